@@ -29,7 +29,7 @@ Partial Public Class frmMain
     ''' of the lower limit, then a line feed. For example, scale index 1 with 650 and 300 gives
     ''' "M106500300". It needs an open port and a selected scale.
     ''' </summary>
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_LimitSet.Click
 
         Dim Hardness_SetMode As String
         Hardness_SetMode = 0
@@ -79,22 +79,21 @@ Partial Public Class frmMain
 
             Dim H_Max As Integer
             Dim H_Min As Integer
-            If cboHardness.SelectedIndex = 4 Or cboHardness.SelectedIndex = 5 Then
-                ' For indexes 4 and 5 the value is multiplied by 10 to carry one decimal place, so
-                ' 45.5 becomes 455.
-                H_Max = Convert.ToSingle(Me.numMax.Text) * 10
-                H_Min = Convert.ToSingle(Me.numMin.Text) * 10
-            End If
-
             '上下限值处理
             Try
                 ' A failed parse is swallowed, for example text with a decimal point or a value
                 ' outside the Int16 range. H_Max and H_Min then keep what they held before this
-                ' block: 0, or the ×10 values for indexes 4 and 5.
+                ' block: 0.
                 H_Max = Convert.ToInt16(Me.numMax.Text)
                 H_Min = Convert.ToInt16(Me.numMin.Text)
             Catch ex As Exception
             End Try
+            If cboHardness.SelectedIndex = 4 Or cboHardness.SelectedIndex = 5 Then
+                ' For indexes 4 and 5 the value is multiplied by 10 to carry one decimal place, so
+                ' 45.5 becomes 455. It follows the plain values above, so the tenfold ones stand.
+                H_Max = Convert.ToSingle(Me.numMax.Text) * 10
+                H_Min = Convert.ToSingle(Me.numMin.Text) * 10
+            End If
 
             '条件判断
             If H_Max > 999 And (cboHardness.SelectedIndex >= 0 And cboHardness.SelectedIndex <= 5) Then
@@ -341,7 +340,7 @@ Partial Public Class frmMain
     ''' Sends the measurement settings as "S", material, unit, direction and averaging digits, then
     ''' a line feed. For example, M3, HRC, ↑ and 5 averages give "S2445".
     ''' </summary>
-    Private Sub ButtonSetOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonSetOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSetChange.Click
         Dim newHD As String
         newHD = 0
         Dim NewMa As String
@@ -530,7 +529,7 @@ Partial Public Class frmMain
 #Region "ComboBox"
 
     '根据不同材料，调整不同单位
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_NewStuff.SelectedIndexChanged
         ' Rebuilds the unit list for the chosen material. The first entry is the label for the
         ' current DisplaySensor, and it defaults to "HLD" when the sensor value matches none of
         ' these cases.
@@ -574,13 +573,8 @@ Partial Public Class frmMain
                 ComboBox_NewUnit.Items.Clear()
                 ComboBox_NewUnit.Items.AddRange(New Object() {Unit, "HRB", "HB"})
                 Exit Sub
-            Case 3
-            Case 4
-            Case 5
-            Case 7
-            Case 8
-            Case 9
-                ' Index 9 gets only the sensor label and HB.
+            Case 3, 4, 5, 7, 8, 9
+                ' These indexes get only the sensor label and HB.
                 ComboBox_NewUnit.Items.Clear()
                 ComboBox_NewUnit.Items.AddRange(New Object() {Unit, "HB"})
                 Exit Sub

@@ -22,7 +22,7 @@ Partial Public Class frmMain
     ''' Sends "D" and a line feed, then decodes the tester's settings from fixed character positions
     ''' in the reply. Timer1 is off during the exchange and is turned back on at every exit.
     ''' </summary>
-    Private Sub ButtonSetRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonSetRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSetRead.Click
         Dim strDataRX As String = ""
         Dim strRX As String = ""
         Dim strRXLength As Integer
@@ -264,10 +264,10 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Sends "A" followed by the three-digit block number from NumericUpDown3, then asks for
-    ''' confirmation.
+    ''' Asks for confirmation, then sends "A" followed by the three-digit block number from
+    ''' NumericUpDown3.
     ''' </summary>
-    Private Sub Button_GroupDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_GroupDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GroupDelete.Click
         If cRS232.PortOpen = True Then
             Timer1.Enabled = False
             ButtonPortCheck.Image = My.Resources.connect_green
@@ -351,8 +351,6 @@ Partial Public Class frmMain
             ' Example: block 42 sends "A042" and a line feed. The number is always zero-padded to
             ' three characters.
             strDateSend = "A" & m & n & s & Chr(10)
-            cRS232.WriteData(strDateSend)
-            cRS232.TimeDelay(300)
             Dim responds As Microsoft.VisualBasic.MsgBoxResult
             Dim iStyle As Microsoft.VisualBasic.MsgBoxStyle
             Dim subTitle As String
@@ -374,6 +372,9 @@ Partial Public Class frmMain
 
             responds = Microsoft.VisualBasic.MsgBox(strnotsure, iStyle, subTitle)
             If responds = MsgBoxResult.Ok Then '判断是否点击"确定"
+                ' The block is deleted only once the question is answered with OK.
+                cRS232.WriteData(strDateSend)
+                cRS232.TimeDelay(300)
                 ' Implicit conversion of the control text. It throws if the text is not numeric.
                 ID = NumericUpDown3.Text
                 If LanguageFlag = "1" Then
@@ -662,15 +663,15 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub Button_GroupRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Button_GroupRead_Click2(Nothing, Nothing)
+    Private Sub Button_GroupRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GroupRead.Click
+        Timer6.Enabled = True
     End Sub
 
     ''' <summary>
     ''' Order matters. The query must be written before the reply is read, since the reader only
     ''' collects bytes already sent by the tester.
     ''' </summary>
-    Private Sub Timer6_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer6_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer6.Tick
         StorageStatRead_Click(Nothing, Nothing)
         StorageStatView_Click(Nothing, Nothing)
     End Sub

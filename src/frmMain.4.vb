@@ -9,6 +9,7 @@ Partial Public Class frmMain
     ''' </summary>
     Public share As Integer
     Dim Value_num As Integer
+    Dim Value_no As Integer
     Public Event DataCome As DataComeEventHandler
     ''' <summary>
     ''' Set True only by a successful handshake in Button10_Click; the port scan reads it to decide
@@ -57,7 +58,7 @@ Partial Public Class frmMain
     ''' Tries COM1 to COM50 in order and stops at the first port that answers the handshake. An
     ''' exception on one port is swallowed so the scan goes on to the next.
     ''' </summary>
-    Private Sub ButtonPortCheck_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPortCheck_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonPortCheck.Click
         ' Kept off during the scan; the handshake turns it back on when it succeeds.
         Timer1.Enabled = False
         Dim error_code As Integer
@@ -120,7 +121,7 @@ Partial Public Class frmMain
     ''' filled, they go to the tester as "U"+ref, "F"+part and "Q"+operator, each ended by a line
     ''' feed, with a 300 ms pause after each command.
     ''' </summary>
-    Private Sub Button_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Save.Click
         Dim msg As String = ""
         Dim mstr As String = ""
 
@@ -216,7 +217,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Reverses the lock done by Save so the three fields can be changed and sent again.
     ''' </summary>
-    Private Sub Button_Edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Edit.Click
         TextBox_bianhao.Enabled = True
         TextBox_bujian.Enabled = True
         TextBox_caozuoyuan.Enabled = True
@@ -224,53 +225,53 @@ Partial Public Class frmMain
         Button_Save.Enabled = True
     End Sub
 
-    Private Sub 选择端口ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 选择端口ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 选择端口ToolStripMenuItem.Click
         TabControl2.SelectedTab = TabPage5
         TabControl3.SelectedTab = TabPage8
     End Sub
 
-    Private Sub 删除ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 删除ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 删除ToolStripMenuItem.Click
         TabControl2.SelectedTab = TabPage5
         TabControl3.SelectedTab = TabPage10
     End Sub
 
-    Private Sub 读页数据ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 读页数据ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 读页数据ToolStripMenuItem.Click
         TabControl2.SelectedTab = TabPage5
         TabControl3.SelectedTab = TabPage9
     End Sub
 
-    Private Sub 硬度计设置ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 硬度计设置ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 硬度计设置ToolStripMenuItem.Click
         TabControl2.SelectedTab = TabPage4
     End Sub
 
-    Private Sub 用户校准ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 用户校准ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 用户校准ToolStripMenuItem.Click
         TabControl2.SelectedTab = TabPage7
     End Sub
 
-    Private Sub 上下限设置ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 上下限设置ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 上下限设置ToolStripMenuItem.Click
         TabControl2.SelectedTab = TabPage6
     End Sub
 
-    Private Sub PrintPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPToolStripMenuItem.Click
         Print(True)
     End Sub
 
-    Private Sub PageSetUpUToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PageSetUpUToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PageSetUpUToolStripMenuItem.Click
         misGoldPrinter.PageSetup()
     End Sub
 
-    Private Sub PrintPreviewRToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintPreviewRToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewRToolStripMenuItem.Click
         Print(False)
     End Sub
 
-    Private Sub SaveStorageSToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SaveStorageSToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveStorageSToolStripMenuItem.Click
         TabControl2.SelectedTab = TabPage5
         TabControl3.SelectedTab = TabPage9
         Call ButtonBlockExport_Click(Nothing, Nothing)
 
     End Sub
 
-    Private Sub ImportBlockIToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ImportBlockIToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImportBlockIToolStripMenuItem.Click
         TabControl2.SelectedTab = TabPage5
         TabControl3.SelectedTab = TabPage9
         ' The list is cleared before import, so imported rows replace what was shown.
@@ -278,15 +279,15 @@ Partial Public Class frmMain
         Call ButtonImport_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub PrintPToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub PrintPToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles PrintPToolStripMenuItem1.Click
         BlockPrint(True)
     End Sub
 
-    Private Sub PageSetupUToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub PageSetupUToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles PageSetupUToolStripMenuItem1.Click
         misGoldPrinter.PageSetup()
     End Sub
 
-    Private Sub PrintPreviewRToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub PrintPreviewRToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles PrintPreviewRToolStripMenuItem1.Click
         BlockPrint(False)
     End Sub
 
@@ -294,7 +295,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Copies the list into a rows × columns array. With includeColumnText, row 0 holds the column
     ''' titles and items start at row 1. For example, 3 items, 7 columns and a header give a 4×7
-    ''' array. Every item must have at least as many subitems as there are columns.
+    ''' array. A column past an item's last subitem is left Nothing.
     ''' </summary>
     Function ToStringArray(ByVal listView As System.Windows.Forms.ListView, ByVal includeColumnText As Boolean) As String(,)
         Dim lvSize As Integer = listView.Items.Count
@@ -317,7 +318,7 @@ Partial Public Class frmMain
         ' present.
         Do While index < lvSize
             For j = 0 To colSize - 1
-                s(index, j) = listView.Items(i).SubItems(j).Text
+                If j < listView.Items(i).SubItems.Count Then s(index, j) = listView.Items(i).SubItems(j).Text
             Next
             index += 1
             i += 1
@@ -329,7 +330,7 @@ Partial Public Class frmMain
     ''' The printer object is released when the form closes and set to Nothing so the disposed
     ''' object is not reached again.
     ''' </summary>
-    Private Sub frmEasyPrint_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmEasyPrint_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         misGoldPrinter.Dispose()
         misGoldPrinter = Nothing
     End Sub
@@ -394,21 +395,21 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub 端口选择SToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 端口选择SToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 端口选择SToolStripMenuItem.Click
         ' The dialog is modal, so this method waits until Form2 is closed.
         Dim m_sub_frm As New Form2    '声明次窗口名称
         m_sub_frm.ShowDialog(Me)          '调用子窗口 
         m_sub_frm = Nothing
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         ' Read with the system ANSI code page.
         Dim rr As New StreamReader("c:\1.txt", System.Text.Encoding.Default)
         TextBox1.Text = rr.ReadToEnd
         rr.Close()
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs)
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         ' True appends to the file instead of overwriting it.
         Dim rr As New StreamWriter("c:\1.txt", True)
         rr.Flush()
@@ -418,7 +419,7 @@ Partial Public Class frmMain
         rr = Nothing
     End Sub
 
-    Private Sub Button3_Click_2(sender As Object, e As EventArgs)
+    Private Sub Button3_Click_2(sender As Object, e As EventArgs) Handles Button3.Click
         Me.ListView1.GridLines = True '显示网格线
         Me.ListView1.View = View.Details '显示细节  
 
@@ -434,7 +435,7 @@ Partial Public Class frmMain
         AddHandler ListView1.ColumnClick, AddressOf listView1_ColumnClick
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked_1(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel1_LinkClicked_1(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
 
         ' Opens str_url with whatever program the shell links to it.
         Process.Start(str_url)
@@ -447,7 +448,7 @@ Partial Public Class frmMain
     ''' operator fields. A line with too few fields throws, and the exception is swallowed, so that
     ''' line is skipped.
     ''' </summary>
-    Private Sub Button5_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click, ExportToolStripMenuItem.Click
         Dim bValudate As Boolean = False
         Dim iReadcounter As Integer
         ' A local string that hides the form's TextBox1 control inside this method.

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMain
     Inherits System.Windows.Forms.Form
 
@@ -1850,6 +1851,141 @@ Partial Class frmMain
         Me.PerformLayout()
 
     End Sub
+
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents Label_curr As System.Windows.Forms.Label
+    Friend WithEvents 退出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 退出ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 导出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 退出ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 端口PToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 端口选择SToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 端口ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 选择端口ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 删除ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 读页数据ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 选项ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 上下限设置ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 用户校准ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 硬度计设置ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 帮助ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 用户指南ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 联系我们ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 关于ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ExportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PrintPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PageSetUpUToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintPreviewRToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ImportBlockIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveStorageSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PrintPToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PageSetupUToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintPreviewRToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LanguageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChineseCToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnglishEToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabelStuffSelect As System.Windows.Forms.Label
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents LabelStand As System.Windows.Forms.Label
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+    Friend WithEvents txtAveResult As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblHardnes_2 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Button_LimitRead As System.Windows.Forms.Button
+    Friend WithEvents Button_LimitSet As System.Windows.Forms.Button
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents Label_TotalPage As System.Windows.Forms.Label
+    Friend WithEvents Label_TotalNum As System.Windows.Forms.Label
+    Friend WithEvents Button_GroupDelete As System.Windows.Forms.Button
+    Friend WithEvents Label_GroupDelete As System.Windows.Forms.Label
+    Friend WithEvents Label_GroupNum As System.Windows.Forms.Label
+    Friend WithEvents Label_ResidualGroup As System.Windows.Forms.Label
+    Friend WithEvents Label_GroupCoun As System.Windows.Forms.Label
+    Friend WithEvents Button_GroupRead As System.Windows.Forms.Button
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents StandValue As System.Windows.Forms.NumericUpDown
+    Friend WithEvents StatusBarPanel1 As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents StatusBarPanel2 As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents StatusBarPanel3 As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents ToolBar1 As System.Windows.Forms.ToolBar
+    Friend WithEvents LV1_New As System.Windows.Forms.ToolBarButton
+    Friend WithEvents LV1_Delete As System.Windows.Forms.ToolBarButton
+    Friend WithEvents LV1_Export As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton6 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents MeanTime0 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents MeanTime3 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents MeanTime4 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents MeanTime5 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents MeanTime6 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents MeanTime7 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton7 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents LV1_Print As System.Windows.Forms.ToolBarButton
+    Friend WithEvents LV1_PageSet As System.Windows.Forms.ToolBarButton
+    Friend WithEvents LV1_Preview As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ComboBoxForProbe As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelForProbe As System.Windows.Forms.Label
+    Friend WithEvents ButtonSetRead As System.Windows.Forms.Button
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelSetAve As System.Windows.Forms.Label
+    Friend WithEvents ButtonSetChange As System.Windows.Forms.Button
+    Friend WithEvents LabelSetDirection As System.Windows.Forms.Label
+    Friend WithEvents LabelSetStuff As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelSetUnit As System.Windows.Forms.Label
+    Friend WithEvents LabelPer As System.Windows.Forms.Label
+    Friend WithEvents LabelMemorySpace As System.Windows.Forms.Label
+    Friend WithEvents ToolBar3 As System.Windows.Forms.ToolBar
+    Friend WithEvents ToolBarButton1 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton4 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton5 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton8 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton9 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton10 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents WantDelBlock As System.Windows.Forms.Label
+    Friend WithEvents ChangeStand As System.Windows.Forms.Button
+    Friend WithEvents Label_ave As System.Windows.Forms.Label
+    Friend WithEvents Button3times As System.Windows.Forms.Button
+    Friend WithEvents Button4times As System.Windows.Forms.Button
+    Friend WithEvents Button5times As System.Windows.Forms.Button
+    Friend WithEvents ToolBar2 As System.Windows.Forms.ToolBar
+    Friend WithEvents TBAve_New As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton2 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ListView3 As System.Windows.Forms.ListView
+    Friend WithEvents Label_Down90 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents TBarMain As System.Windows.Forms.ToolBar
+    Friend WithEvents tbtnNew As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbtnExport As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbtnPrint As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbtnL As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbtnHRC As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbtnHRB As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbtnHB As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbtnHV As System.Windows.Forms.ToolBarButton
+    Friend WithEvents Label_bianhao As System.Windows.Forms.Label
+    Friend WithEvents Label_bujian As System.Windows.Forms.Label
+    Friend WithEvents Label_caozuoyuan As System.Windows.Forms.Label
+    Friend WithEvents Timer5 As System.Windows.Forms.Timer
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Timer7 As System.Windows.Forms.Timer
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents OpenFileDialog2 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Button5 As System.Windows.Forms.Button
 
 #End Region
 

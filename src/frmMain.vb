@@ -9,8 +9,10 @@ Partial Public Class frmMain
     ''' INI reads, language texts, list columns, then the port scan. The serial settings are fixed
     ''' before the scan so every port tried uses 9600 baud, no parity, 8 data bits and 1 stop bit.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim lngResult As Integer, intPort As Integer
+        cRS232 = New cRS232()
+        misGoldPrinter = New GoldPrinter.MisGoldPrinter()
         ' The logo is optional; with no logo.jpg beside the program the picture box keeps whatever
         ' image it already has.
         Dim info_path As String = Application.StartupPath & "\logo.jpg"
@@ -419,7 +421,7 @@ Partial Public Class frmMain
 
     '状态栏显示：日期，时间
 
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         ' Panel 1 shows the date and panel 2 the time; panel 0 holds the port text set at load.
         If LanguageFlag = "1" Then
             StatusBar1.Panels(1).Text = "日期:" & Now.ToShortDateString
@@ -459,7 +461,7 @@ Partial Public Class frmMain
 
     '清空一栏
 
-    Private Sub ButtonClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 退出ToolStripMenuItem1.Click
         ' An empty table is left alone with no prompt; the question only appears when Value_num is
         ' above 0.
         If Value_num > 0 Then
