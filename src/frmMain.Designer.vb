@@ -1852,6 +1852,14 @@ Partial Class frmMain
 
     End Sub
 
+    'Form 重写 Dispose，以清理组件列表。
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
     Private components As System.ComponentModel.IContainer
     Friend WithEvents Label_curr As System.Windows.Forms.Label
     Friend WithEvents 退出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
