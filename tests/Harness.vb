@@ -135,7 +135,7 @@ Public Class Harness
                 Dialogs.Add(f.Text)
                 OnDialog(f)
             Else
-                Dialogs.Add(f.Text)
+                Dialogs.Add(If(f.Text = "", f.GetType().Name, f.Text))
                 f.Close()
             End If
         Next

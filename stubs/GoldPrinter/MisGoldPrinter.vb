@@ -40,7 +40,11 @@ Public Class MisGoldPrinter
     ''' the top of each page.
     ''' </summary>
     Private Sub mDocument_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles mDocument.PrintPage
-        Dim area As Rectangle = e.MarginBounds
+        ' Drawn in points, the one unit that text and lines share on every platform; the margins
+        ' come in hundredths of an inch.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim margins As Rectangle = e.MarginBounds
+        Dim area As New RectangleF(margins.X * 0.72F, margins.Y * 0.72F, margins.Width * 0.72F, margins.Height * 0.72F)
         Dim y As Single = area.Top
         Using font As New Font(FontFamily.GenericSansSerif, 9), bold As New Font(FontFamily.GenericSansSerif, 9, FontStyle.Bold), titleFont As New Font(FontFamily.GenericSansSerif, 14, FontStyle.Bold)
             If mNextRow = 0 Then

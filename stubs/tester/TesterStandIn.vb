@@ -32,7 +32,9 @@
 '
 ' Commands: one line each, ended by a line feed (chr 10); a carriage return is ignored; blank lines are
 ' skipped. The first letter chooses the command:
-'   G            handshake. Reply "G,READY," & block count as 3 digits & chr(10)   e.g. "G,READY,004" (14 bytes)
+'   G            handshake. Reply "G,READY," & block count as 3 digits & "," & probe digit & chr(10)
+'                  e.g. "G,READY,004,6" + LF = 14 bytes. The program wants at least 13 characters back
+'                  (it counts its own 2-char "G\n" and needs 15), so the probe digit makes up the length.
 '   D            read settings. Reply 12 characters & chr(10):
 '                  index 0 'D', 1 'S', 2 ':', 3 material, 4 unit, 5 direction, 6 ',', 7 'A', 8 ':',
 '                  9 average, 10 'P', 11 probe digit               e.g. "DS:000,A:0P6"
@@ -163,7 +165,7 @@ Module Program
         Dim reply As String = Nothing
         Select Case line(0)
             Case "G"c
-                reply = "G,READY," & Blocks.Count.ToString("000")
+                reply = "G,READY," & Blocks.Count.ToString("000") & "," & Probe
             Case "D"c
                 reply = "DS:" & Material & Unit & Direction & ",A:" & Average & "P" & Probe
             Case "S"c
