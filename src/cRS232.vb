@@ -60,7 +60,12 @@ Public Class cRS232
 
     ''' <summary>Gives what has arrived since the last read, and its length.</summary>
     Public Sub ReadData(ByRef length As Integer, ByRef text As String)
-        text = mPort.ReadExisting()
+        ' An empty read is answered at once: a read of nothing would wait for the next byte.
+        If mPort.BytesToRead = 0 Then
+            text = ""
+        Else
+            text = mPort.ReadExisting()
+        End If
         length = text.Length
     End Sub
 
