@@ -27,12 +27,12 @@ Public Class Harness
 
     ''' <summary>
     ''' Starts the stand-in with data (the sample data when Nothing) unless withTester is False, then
-    ''' the program's form in the given language.
+    ''' the program's form in the given language (Nothing keeps the one in Setting.ini).
     ''' </summary>
     Public Sub New(Optional ByVal withTester As Boolean = True, Optional ByVal data As String = Nothing, Optional ByVal language As String = "0")
         Directory.CreateDirectory(PtyFolder)
         TempRecoder.SettingsFile.WriteSetting("PortName", PtyFolder & "/ttyS{0}")
-        TempRecoder.SettingsFile.WriteSetting("LanguageFlag", language)
+        If language IsNot Nothing Then TempRecoder.SettingsFile.WriteSetting("LanguageFlag", language)
         If withTester Then StartTester(data)
         watcher = New Timer With {.Interval = 50}
         watcher.Start()
@@ -143,7 +143,7 @@ Public Class Harness
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Form.cRS232.PortOpen Then Form.cRS232.PortOpen = False
-        Form.Close()
+        If Not Form.IsDisposed Then Form.Close()
         Form.Dispose()
         watcher.Stop()
         StopTester()
