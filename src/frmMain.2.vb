@@ -83,7 +83,7 @@ Partial Public Class frmMain
                 ' to CSng, so a non-digit there raises InvalidCastException.
                 position5 = CSng(strDataRX.Substring(position + &H5, 1))
                 If LanguageFlag = "1" Then
-                    ' A code outside 0 to 8 leaves the text from the previous read in place. The
+                    ' A code outside 0 to 9 leaves the text from the previous read in place. The
                     ' same holds for the unit, direction and averaging lists below.
                     Select Case position5
                         Case 0
@@ -104,6 +104,8 @@ Partial Public Class frmMain
                             TextBox_OldStuff.Text = "M8 黄铜"
                         Case 8
                             TextBox_OldStuff.Text = "M9 铜合金"
+                        Case 9
+                            TextBox_OldStuff.Text = "M10 锻钢"
                     End Select
                 Else
                     Select Case position5
@@ -125,6 +127,8 @@ Partial Public Class frmMain
                             TextBox_OldStuff.Text = "M8 Bronze"
                         Case 8
                             TextBox_OldStuff.Text = "M9 Wrought Copper"
+                        Case 9
+                            TextBox_OldStuff.Text = "M10 Forging Steel"
                     End Select
                 End If
 

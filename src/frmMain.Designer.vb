@@ -545,7 +545,6 @@ Partial Class frmMain
         'cboHardness
         '
         Me.cboHardness.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboHardness.ItemHeight = 12
         Me.cboHardness.Items.AddRange(New Object() {"HLD", "HV", "HB", "HRB", "HRC", "HS", "σb"})
         Me.cboHardness.Location = New System.Drawing.Point(276, 41)
         Me.cboHardness.Name = "cboHardness"
@@ -1286,7 +1285,7 @@ Partial Class frmMain
         '
         'ToolBar3
         '
-        Me.ToolBar3.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.ToolBar3.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ToolBar3.Appearance = System.Windows.Forms.ToolBarAppearance.Flat

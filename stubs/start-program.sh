@@ -30,4 +30,4 @@ else
     gcc -shared -fPIC -o stubs/tester/bin/shim/modemlines.so stubs/tester/modemlines.c -ldl
 fi
 MONO_IOMAP=all LD_PRELOAD="$PWD/stubs/tester/bin/shim/modemlines.so" mono "$PWD/$out/TempRecoder.exe"
-while pgrep -f "$out/TempRecoder.exe" > /dev/null; do sleep 1; done
+while pgrep -f " $PWD/$out/TempRecoder.exe" > /dev/null; do sleep 1; done

@@ -35,6 +35,14 @@ Public Class TesterSettingsTests
             Assert.Contains("Set up successfully.", h.Messages)
             h.Click(h.Form.ButtonSetRead)
             Assert.Equal({"M3 Stainless Steel", "HRC", "↑", "5 times"}, {h.Form.TextBox_OldStuff.Text, h.Form.TextBox_OldUnit.Text, h.Form.TextBox_OldDirection.Text, h.Form.TextBox_OldAve.Text})
+            h.Form.ComboBox_NewStuff.SelectedIndex = 9
+            h.Form.ComboBox_NewUnit.SelectedItem = "HB"
+            h.Form.ComboBox_NewDirection.SelectedItem = "↓"
+            h.Form.ComboBox_NewAve.SelectedItem = "7 times"
+            h.Click(h.Form.ButtonSetChange)
+            Assert.Equal("S9207", h.State()("last"))
+            h.Click(h.Form.ButtonSetRead)
+            Assert.Equal({"M10 Forging Steel", "HB", "↓", "7 times"}, {h.Form.TextBox_OldStuff.Text, h.Form.TextBox_OldUnit.Text, h.Form.TextBox_OldDirection.Text, h.Form.TextBox_OldAve.Text})
         End Using
     End Sub
 

@@ -25,10 +25,13 @@ Public Class MisGoldPrinter
     End Sub
 
     Public Sub Preview()
+        ' The preview leaves its own controller on the document; a later Print needs the old one.
+        Dim controller As PrintController = mDocument.PrintController
         Using dialog As New PrintPreviewDialog()
             dialog.Document = mDocument
             dialog.ShowDialog()
         End Using
+        mDocument.PrintController = controller
     End Sub
 
     Private Sub mDocument_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles mDocument.BeginPrint
@@ -40,11 +43,15 @@ Public Class MisGoldPrinter
     ''' the top of each page.
     ''' </summary>
     Private Sub mDocument_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles mDocument.PrintPage
-        ' Drawn in points, the one unit that text and lines share on every platform; the margins
-        ' come in hundredths of an inch.
-        e.Graphics.PageUnit = GraphicsUnit.Point
+        ' A printer gets points, the one unit that its text and lines share on every platform; the
+        ' preview keeps its own unit, hundredths of an inch like the margins, in which text shows.
+        Dim scale As Single = 1
+        If Not mDocument.PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            scale = 0.72F
+        End If
         Dim margins As Rectangle = e.MarginBounds
-        Dim area As New RectangleF(margins.X * 0.72F, margins.Y * 0.72F, margins.Width * 0.72F, margins.Height * 0.72F)
+        Dim area As New RectangleF(margins.X * scale, margins.Y * scale, margins.Width * scale, margins.Height * scale)
         Dim y As Single = area.Top
         Using font As New Font(FontFamily.GenericSansSerif, 9), bold As New Font(FontFamily.GenericSansSerif, 9, FontStyle.Bold), titleFont As New Font(FontFamily.GenericSansSerif, 14, FontStyle.Bold)
             If mNextRow = 0 Then

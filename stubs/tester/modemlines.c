@@ -1,4 +1,4 @@
-/* modemlines.c - LD_PRELOAD shim for the tester stand-in (see TesterStandIn.vb and /work/shared/NOTES.md).
+/* modemlines.c - LD_PRELOAD shim for the tester stand-in (see TesterStandIn.vb).
  * Mono's SerialPort.Open fails on a pseudo-terminal because the modem-line ioctls (TIOCMGET/TIOCMSET/
  * TIOCMBIS/TIOCMBIC) give ENOTTY there. This wrapper passes every ioctl to the real one and, only when
  * such a modem-line call fails with ENOTTY, reports success (TIOCMGET answers DSR|CTS|CD).
