@@ -38,7 +38,7 @@ Public Class PrintDataSource
             Next
             Dim K As Double
             '//最后一列为前两列的值相乘结果
-            K = Double.Parse(l_DataTable.Rows(i).Item(l_ColumnCount - 2).ToString) * Double.Parse(l_DataTable.Rows(i).Item((l_ColumnCount - 3)).ToString)
+            K = Double.Parse(l_DataTable.Rows(i).Item(l_ColumnCount - 2).ToString, Globalization.CultureInfo.InvariantCulture) * Double.Parse(l_DataTable.Rows(i).Item((l_ColumnCount - 3)).ToString, Globalization.CultureInfo.InvariantCulture)
             ' Product of columns 4 and 3; for the second row, 2 × 6.2 = 12.4.
             l_DataTable.Rows(i)(l_ColumnCount - 1) = K.ToString
         Next

@@ -369,9 +369,9 @@ Partial Public Class frmMain
                     NewMa = "4"
                 ElseIf ComboBox_NewStuff.SelectedItem = "M6 铸铝" Then
                     NewMa = "5"
-                ElseIf ComboBox_NewStuff.SelectedItem = "M7 青铜" Then
+                ElseIf ComboBox_NewStuff.SelectedItem = "M7 黄铜" Then
                     NewMa = "6"
-                ElseIf ComboBox_NewStuff.SelectedItem = "M8 黄铜" Then
+                ElseIf ComboBox_NewStuff.SelectedItem = "M8 青铜" Then
                     NewMa = "7"
                 ElseIf ComboBox_NewStuff.SelectedItem = "M9 铜合金" Then
                     NewMa = "8"

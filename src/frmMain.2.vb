@@ -67,7 +67,7 @@ Partial Public Class frmMain
                     Exit Sub
                 End If
 
-                If strDataRX.Length < 9 Then
+                If strDataRX.Length < 14 Then
                     If LanguageFlag = "1" Then
                         MsgBox("没有进入Leeb hardness tester的传输界面", MsgBoxStyle.Exclamation, "错误")
                     Else
@@ -77,177 +77,188 @@ Partial Public Class frmMain
                     Exit Sub
                 End If
 
-                ' position stays 0. Material is at index 5, unit at 6, direction at 7, averaging
-                ' at 11 (&HB) and probe at 13 (&HD). With the two command characters in front,
-                ' index 5 is the fourth character of the reply. Each field is one character passed
-                ' to CSng, so a non-digit there raises InvalidCastException.
-                position5 = CSng(strDataRX.Substring(position + &H5, 1))
-                If LanguageFlag = "1" Then
-                    ' A code outside 0 to 9 leaves the text from the previous read in place. The
-                    ' same holds for the unit, direction and averaging lists below.
-                    Select Case position5
-                        Case 0
-                            TextBox_OldStuff.Text = "M1 碳钢和铸钢"
+                Try
+                    ' position stays 0. Material is at index 5, unit at 6, direction at 7, averaging
+                    ' at 11 (&HB) and probe at 13 (&HD). With the two command characters in front,
+                    ' index 5 is the fourth character of the reply. Each field is one character passed
+                    ' to CSng, so a non-digit there raises InvalidCastException, which is reported as
+                    ' a failed read.
+                    position5 = CSng(strDataRX.Substring(position + &H5, 1))
+                    If LanguageFlag = "1" Then
+                        ' A code outside 0 to 9 leaves the text from the previous read in place. The
+                        ' same holds for the unit, direction and averaging lists below.
+                        Select Case position5
+                            Case 0
+                                TextBox_OldStuff.Text = "M1 碳钢和铸钢"
+                            Case 1
+                                TextBox_OldStuff.Text = "M2 合金工具钢"
+                            Case 2
+                                TextBox_OldStuff.Text = "M3 不锈钢"
+                            Case 3
+                                TextBox_OldStuff.Text = "M4 灰铸铁"
+                            Case 4
+                                TextBox_OldStuff.Text = "M5 球墨铸铁"
+                            Case 5
+                                TextBox_OldStuff.Text = "M6 铸铝"
+                            Case 6
+                                TextBox_OldStuff.Text = "M7 黄铜"
+                            Case 7
+                                TextBox_OldStuff.Text = "M8 青铜"
+                            Case 8
+                                TextBox_OldStuff.Text = "M9 铜合金"
+                            Case 9
+                                TextBox_OldStuff.Text = "M10 锻钢"
+                        End Select
+                    Else
+                        Select Case position5
+                            Case 0
+                                TextBox_OldStuff.Text = "M1 Steel/Cast Steel"
+                            Case 1
+                                TextBox_OldStuff.Text = "M2 Alloy Tool Steel"
+                            Case 2
+                                TextBox_OldStuff.Text = "M3 Stainless Steel"
+                            Case 3
+                                TextBox_OldStuff.Text = "M4 Lamellar Iron"
+                            Case 4
+                                TextBox_OldStuff.Text = "M5 Nodular Iron"
+                            Case 5
+                                TextBox_OldStuff.Text = "M6 Cast Aluminum"
+                            Case 6
+                                TextBox_OldStuff.Text = "M7 Brass"
+                            Case 7
+                                TextBox_OldStuff.Text = "M8 Bronze"
+                            Case 8
+                                TextBox_OldStuff.Text = "M9 Wrought Copper"
+                            Case 9
+                                TextBox_OldStuff.Text = "M10 Forging Steel"
+                        End Select
+                    End If
+
+
+                    position9 = CSng(strDataRX.Substring(position + &HD, 1))
+                    ' Codes 1 to 5 are named probes and 0 is E. Any other digit shows D, so this box
+                    ' is never left stale.
+                    Select Case position9
                         Case 1
-                            TextBox_OldStuff.Text = "M2 合金工具钢"
+                            TextBoxForProbe.Text = "DC"
                         Case 2
-                            TextBox_OldStuff.Text = "M3 不锈钢"
+                            TextBoxForProbe.Text = "DL"
                         Case 3
-                            TextBox_OldStuff.Text = "M4 灰铸铁"
+                            TextBoxForProbe.Text = "D15"
                         Case 4
-                            TextBox_OldStuff.Text = "M5 球墨铸铁"
+                            TextBoxForProbe.Text = "G"
                         Case 5
-                            TextBox_OldStuff.Text = "M6 铸铝"
+                            TextBoxForProbe.Text = "C"
+                        Case 0
+                            TextBoxForProbe.Text = "E"
+                        Case Else
+                            TextBoxForProbe.Text = "D"
+                    End Select
+
+                    position6 = CSng(strDataRX.Substring(position + &H6, 1))
+                    Select Case position6
+                        ' The Leeb scale for code 0 follows DisplaySensor. Any value other than the
+                        ' six listed shows HLD.
+                        Case 0
+                            If DisplaySensor = "DL" Then
+                                TextBox_OldUnit.Text = "LDL"
+                            ElseIf DisplaySensor = "DC" Then
+                                TextBox_OldUnit.Text = "LDC"
+                            ElseIf DisplaySensor = "D15" Then
+                                TextBox_OldUnit.Text = "D15"
+                            ElseIf DisplaySensor = "G" Then
+                                TextBox_OldUnit.Text = "HLG"
+                            ElseIf DisplaySensor = "C" Then
+                                TextBox_OldUnit.Text = "HLC"
+                            ElseIf DisplaySensor = "E" Then
+                                TextBox_OldUnit.Text = "HLE"
+                            Else
+                                TextBox_OldUnit.Text = "HLD"
+                            End If
+                        Case 1
+                            TextBox_OldUnit.Text = "HV"
+                        Case 2
+                            TextBox_OldUnit.Text = "HB"
+                        Case 3
+                            TextBox_OldUnit.Text = "HRB"
+                        Case 4
+                            TextBox_OldUnit.Text = "HRC"
+                        Case 5
+                            TextBox_OldUnit.Text = "HS"
                         Case 6
-                            TextBox_OldStuff.Text = "M7 青铜"
+                            TextBox_OldUnit.Text = "HB_GG"
                         Case 7
-                            TextBox_OldStuff.Text = "M8 黄铜"
+                            TextBox_OldUnit.Text = "HB_GGG"
                         Case 8
-                            TextBox_OldStuff.Text = "M9 铜合金"
-                        Case 9
-                            TextBox_OldStuff.Text = "M10 锻钢"
+                            TextBox_OldUnit.Text = "σb"
                     End Select
-                Else
-                    Select Case position5
+
+                    position7 = CSng(strDataRX.Substring(position + &H7, 1))
+                    Select Case position7
                         Case 0
-                            TextBox_OldStuff.Text = "M1 Steel/Cast Steel"
+                            TextBox_OldDirection.Text = "↓"
                         Case 1
-                            TextBox_OldStuff.Text = "M2 Alloy Tool Steel"
+                            TextBox_OldDirection.Text = "↙"
                         Case 2
-                            TextBox_OldStuff.Text = "M3 Stainless Steel"
+                            TextBox_OldDirection.Text = "←"
                         Case 3
-                            TextBox_OldStuff.Text = "M4 Lamellar Iron"
+                            TextBox_OldDirection.Text = "↖"
                         Case 4
-                            TextBox_OldStuff.Text = "M5 Nodular Iron"
+                            TextBox_OldDirection.Text = "↑"
                         Case 5
-                            TextBox_OldStuff.Text = "M6 Cast Aluminum"
-                        Case 6
-                            TextBox_OldStuff.Text = "M7 Brass"
-                        Case 7
-                            TextBox_OldStuff.Text = "M8 Bronze"
-                        Case 8
-                            TextBox_OldStuff.Text = "M9 Wrought Copper"
-                        Case 9
-                            TextBox_OldStuff.Text = "M10 Forging Steel"
+                            TextBox_OldDirection.Text = "Auto"
                     End Select
-                End If
 
-
-                position9 = CSng(strDataRX.Substring(position + &HD, 1))
-                ' Codes 1 to 5 are named probes and 0 is E. Any other digit shows D, so this box
-                ' is never left stale.
-                Select Case position9
-                    Case 1
-                        TextBoxForProbe.Text = "DC"
-                    Case 2
-                        TextBoxForProbe.Text = "DL"
-                    Case 3
-                        TextBoxForProbe.Text = "D15"
-                    Case 4
-                        TextBoxForProbe.Text = "G"
-                    Case 5
-                        TextBoxForProbe.Text = "C"
-                    Case 0
-                        TextBoxForProbe.Text = "E"
-                    Case Else
-                        TextBoxForProbe.Text = "D"
-                End Select
-
-                position6 = CSng(strDataRX.Substring(position + &H6, 1))
-                Select Case position6
-                    ' The Leeb scale for code 0 follows DisplaySensor. Any value other than the
-                    ' six listed shows HLD.
-                    Case 0
-                        If DisplaySensor = "DL" Then
-                            TextBox_OldUnit.Text = "LDL"
-                        ElseIf DisplaySensor = "DC" Then
-                            TextBox_OldUnit.Text = "LDC"
-                        ElseIf DisplaySensor = "D15" Then
-                            TextBox_OldUnit.Text = "D15"
-                        ElseIf DisplaySensor = "G" Then
-                            TextBox_OldUnit.Text = "HLG"
-                        ElseIf DisplaySensor = "C" Then
-                            TextBox_OldUnit.Text = "HLC"
-                        ElseIf DisplaySensor = "E" Then
-                            TextBox_OldUnit.Text = "HLE"
-                        Else
-                            TextBox_OldUnit.Text = "HLD"
-                        End If
-                    Case 1
-                        TextBox_OldUnit.Text = "HV"
-                    Case 2
-                        TextBox_OldUnit.Text = "HB"
-                    Case 3
-                        TextBox_OldUnit.Text = "HRB"
-                    Case 4
-                        TextBox_OldUnit.Text = "HRC"
-                    Case 5
-                        TextBox_OldUnit.Text = "HS"
-                    Case 6
-                        TextBox_OldUnit.Text = "HB_GG"
-                    Case 7
-                        TextBox_OldUnit.Text = "HB_GGG"
-                    Case 8
-                        TextBox_OldUnit.Text = "σb"
-                End Select
-
-                position7 = CSng(strDataRX.Substring(position + &H7, 1))
-                Select Case position7
-                    Case 0
-                        TextBox_OldDirection.Text = "↓"
-                    Case 1
-                        TextBox_OldDirection.Text = "↙"
-                    Case 2
-                        TextBox_OldDirection.Text = "←"
-                    Case 3
-                        TextBox_OldDirection.Text = "↖"
-                    Case 4
-                        TextBox_OldDirection.Text = "↑"
-                    Case 5
-                        TextBox_OldDirection.Text = "Auto"
-                End Select
-
-                position4 = CSng(strDataRX.Substring(position + &HB, 1))
-                If LanguageFlag = "1" Then
-                    ' Codes 1 and 2 show "--" rather than an averaging count.
-                    Select Case position4
-                        Case 0
-                            TextBox_OldAve.Text = "不平均"
-                        Case 1
-                            TextBox_OldAve.Text = "--"
-                        Case 2
-                            TextBox_OldAve.Text = "--"
-                        Case 3
-                            TextBox_OldAve.Text = "3次平均"
-                        Case 4
-                            TextBox_OldAve.Text = "4次平均"
-                        Case 5
-                            TextBox_OldAve.Text = "5次平均"
-                        Case 6
-                            TextBox_OldAve.Text = "6次平均"
-                        Case 7
-                            TextBox_OldAve.Text = "7次平均"
-                    End Select
-                Else
-                    Select Case position4
-                        Case 0
-                            TextBox_OldAve.Text = "0 time"
-                        Case 1
-                            TextBox_OldAve.Text = "--"
-                        Case 2
-                            TextBox_OldAve.Text = "--"
-                        Case 3
-                            TextBox_OldAve.Text = "3 times"
-                        Case 4
-                            TextBox_OldAve.Text = "4 times"
-                        Case 5
-                            TextBox_OldAve.Text = "5 times"
-                        Case 6
-                            TextBox_OldAve.Text = "6 times"
-                        Case 7
-                            TextBox_OldAve.Text = "7 times"
-                    End Select
-                End If
+                    position4 = CSng(strDataRX.Substring(position + &HB, 1))
+                    If LanguageFlag = "1" Then
+                        ' Codes 1 and 2 show "--" rather than an averaging count.
+                        Select Case position4
+                            Case 0
+                                TextBox_OldAve.Text = "不平均"
+                            Case 1
+                                TextBox_OldAve.Text = "--"
+                            Case 2
+                                TextBox_OldAve.Text = "--"
+                            Case 3
+                                TextBox_OldAve.Text = "3次平均"
+                            Case 4
+                                TextBox_OldAve.Text = "4次平均"
+                            Case 5
+                                TextBox_OldAve.Text = "5次平均"
+                            Case 6
+                                TextBox_OldAve.Text = "6次平均"
+                            Case 7
+                                TextBox_OldAve.Text = "7次平均"
+                        End Select
+                    Else
+                        Select Case position4
+                            Case 0
+                                TextBox_OldAve.Text = "0 time"
+                            Case 1
+                                TextBox_OldAve.Text = "--"
+                            Case 2
+                                TextBox_OldAve.Text = "--"
+                            Case 3
+                                TextBox_OldAve.Text = "3 times"
+                            Case 4
+                                TextBox_OldAve.Text = "4 times"
+                            Case 5
+                                TextBox_OldAve.Text = "5 times"
+                            Case 6
+                                TextBox_OldAve.Text = "6 times"
+                            Case 7
+                                TextBox_OldAve.Text = "7 times"
+                        End Select
+                    End If
+                Catch ex As Exception
+                    If LanguageFlag = "1" Then
+                        MsgBox("读取失败", MsgBoxStyle.Exclamation, "错误")
+                    Else
+                        MsgBox("Failed to read.", MsgBoxStyle.Exclamation, "Error")
+                    End If
+                    Timer1.Enabled = True
+                    Exit Sub
+                End Try
 
             Loop While strDataRX.Length <= 1
             If LanguageFlag = "1" Then
@@ -643,6 +654,11 @@ Partial Public Class frmMain
                 Catch ex As Exception
                     Timer1.Enabled = True
                     Timer6.Enabled = False
+                    If LanguageFlag = "1" Then
+                        MsgBox("读取失败", MsgBoxStyle.Exclamation, "错误")
+                    Else
+                        MsgBox("Failed to read.", MsgBoxStyle.Exclamation, "Error")
+                    End If
                     Exit Sub
                 End Try
 

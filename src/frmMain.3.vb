@@ -45,7 +45,7 @@ Partial Public Class frmMain
             Timer1.Enabled = True
             Exit Sub
         End If
-        ' Timer1 is stopped while the port is read and restarted on each failure exit.
+        ' Timer1 is stopped while the port is read and restarted on every exit.
         Timer1.Enabled = False
         ButtonPortCheck.Image = My.Resources.connect_green
 
@@ -70,16 +70,27 @@ Partial Public Class frmMain
                 Timer1.Enabled = True
                 Exit Sub
             Else
-                ' The group count is the three characters from index 2. There is no Try here, so a
-                ' reply under 5 characters or with non-digits there throws out of the handler.
-                TextBox_GroupCoun.Text = CInt(ReadString.Substring(n + 2, 3))
-                ' 999 minus the stored count. With 120 groups stored this shows 879.
-                TextBox_ResidualGroup.Text = 999 - (CInt(ReadString.Substring(n + 2, 3)))
-                ' The division runs before the subtraction, so 200 stored groups show 99.5.
-                TextBoxMemoryPer.Text = 100 - (CInt(ReadString.Substring(n + 2, 3))) / 400
+                ' The group count is the three characters from index 2. A reply under 5 characters
+                ' or with non-digits there is a failed read.
+                Try
+                    TextBox_GroupCoun.Text = CInt(ReadString.Substring(n + 2, 3))
+                    ' 999 minus the stored count. With 120 groups stored this shows 879.
+                    TextBox_ResidualGroup.Text = 999 - (CInt(ReadString.Substring(n + 2, 3)))
+                    ' The division runs before the subtraction, so 200 stored groups show 99.5.
+                    TextBoxMemoryPer.Text = 100 - (CInt(ReadString.Substring(n + 2, 3))) / 400
+                Catch ex As Exception
+                    If LanguageFlag = "1" Then
+                        MsgBox("读取失败", MsgBoxStyle.Exclamation, "错误")
+                    Else
+                        MsgBox("Failed to read.", MsgBoxStyle.Exclamation, "Error")
+                    End If
+                    Timer1.Enabled = True
+                    Exit Sub
+                End Try
 
             End If
         Loop While ReadString.Length <= 1
+        Timer1.Enabled = True
         If LanguageFlag = "1" Then
             MsgBox("读取成功", MsgBoxStyle.Information, "存储")
         Else
@@ -315,9 +326,10 @@ Partial Public Class frmMain
                     ToolBarButton3.Enabled = True
                     Exit Sub
                 End If
-                ' Replies under 8 characters count as failed reads. Any reply that gets past here
-                ' is longer than 1 character, so the Do loop body runs only once.
-                If (ReadString.Length < 8) Then
+                ' Replies under 15 characters, shorter than the head laid out below, count as failed
+                ' reads. Any reply that gets past here is longer than 1 character, so the Do loop
+                ' body runs only once.
+                If (ReadString.Length < 15) Then
                     Timer4.Enabled = False
                     Timer1.Enabled = True
                     If LanguageFlag = "1" Then
@@ -347,6 +359,13 @@ Partial Public Class frmMain
                         Exit Sub
                     End If
                 Catch ex As Exception
+                    Timer4.Enabled = False
+                    Timer1.Enabled = True
+                    If LanguageFlag = "1" Then
+                        MsgBox("读取失败", MsgBoxStyle.Exclamation, "错误")
+                    Else
+                        MsgBox("Failed to read.", MsgBoxStyle.Exclamation, "Error")
+                    End If
                     ToolBarButton3.Enabled = True
                     Exit Sub
                 End Try
@@ -420,9 +439,9 @@ Partial Public Class frmMain
                                 Case 5
                                     MaterialString = "铸铝"
                                 Case 6
-                                    MaterialString = "青铜"
-                                Case 7
                                     MaterialString = "黄铜"
+                                Case 7
+                                    MaterialString = "青铜"
                                 Case 8
                                     MaterialString = "铜合金"
                                 Case 9
@@ -542,6 +561,8 @@ Partial Public Class frmMain
                         End If
 
                     Catch ex As Exception
+                        Timer4.Enabled = False
+                        Timer1.Enabled = True
                         If LanguageFlag = "1" Then
                             MsgBox("读取失败", MsgBoxStyle.Exclamation, "错误")
                         Else

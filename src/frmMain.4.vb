@@ -61,13 +61,16 @@ Partial Public Class frmMain
     Private Sub ButtonPortCheck_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonPortCheck.Click
         ' Kept off during the scan; the handshake turns it back on when it succeeds.
         Timer1.Enabled = False
+        ' Cleared so that a handshake from an earlier scan does not count for a port of this one.
+        PotrFlagAgain = False
         Dim error_code As Integer
         For portcontact As Integer = 1 To 50
             Try
                 cRS232.CommPort = portcontact
-                ' Toggles the open state instead of setting it, and raises no prompt if the port
-                ' is already taken.
-                cRS232.PortOpen = Not cRS232.PortOpen  '关闭端口，不提示是否指定端口被占用
+                ' Closes the port left open by the last try or scan, then opens this one; no
+                ' prompt is raised if the port is already taken.
+                cRS232.PortOpen = False  '关闭端口，不提示是否指定端口被占用
+                cRS232.PortOpen = True
                 If cRS232.PortFlag Then
                     ' Runs the "G" handshake on this port; PotrFlagAgain tells the result.
                     Button10_Click(Nothing, Nothing)
@@ -431,7 +434,8 @@ Partial Public Class frmMain
         Me.ListView1.Items.Add(New ListViewItem(New String() {"5", "碳钢和铸钢", "↓", "HLD", "575", "575", "1"}))
         Me.ListView1.Items.Add(New ListViewItem(New String() {"6", "碳钢和铸钢", "↓", "HLD", "577", "577", "1"}))
         Me.ListView1.Items.Add(New ListViewItem(New String() {"7", "碳钢和铸钢", "↓", "HLD", "577", "577", "1"}))
-        Value_num += 8
+        Value_num += 7
+        RemoveHandler ListView1.ColumnClick, AddressOf listView1_ColumnClick
         AddHandler ListView1.ColumnClick, AddressOf listView1_ColumnClick
     End Sub
 

@@ -138,7 +138,7 @@ Partial Public Class frmMain
             ' Both combo boxes are cleared before filling so a second run of this code does not
             ' add duplicate entries.
             ComboBox_NewStuff.Items.Clear()
-            ComboBox_NewStuff.Items.AddRange(New Object() {"M1 碳钢和铸钢", "M2 合金工具钢", "M3 不锈钢", "M4 灰铸铁", "M5 球墨铸铁", "M6 铸铝", "M7 青铜", "M8 黄铜", "M9 铜合金", "M10 锻钢"})
+            ComboBox_NewStuff.Items.AddRange(New Object() {"M1 碳钢和铸钢", "M2 合金工具钢", "M3 不锈钢", "M4 灰铸铁", "M5 球墨铸铁", "M6 铸铝", "M7 黄铜", "M8 青铜", "M9 铜合金", "M10 锻钢"})
             ComboBox_NewAve.Items.Clear()
             ' Averaging choices are in the same order as the MeanTime0, 3, 4, 5, 6 and 7 buttons:
             ' index 0 means no averaging, indexes 1 to 5 mean 3 to 7 readings.

@@ -23,17 +23,23 @@ Public Class Harness
     Public Form As TempRecoder.frmMain
 
     Private standIn As Process
+    Private ReadOnly devices As New Dictionary(Of String, Process)
     Private WithEvents watcher As Timer
 
     ''' <summary>
-    ''' Starts the stand-in with data (the sample data when Nothing) unless withTester is False, then
-    ''' the program's form in the given language (Nothing keeps the one in Setting.ini).
+    ''' Starts the stand-in with data (the sample data when Nothing) unless withTester is False, or
+    ''' in its place a device that answers deviceReply to every command, then the program's form in
+    ''' the given language (Nothing keeps the one in Setting.ini).
     ''' </summary>
-    Public Sub New(Optional ByVal withTester As Boolean = True, Optional ByVal data As String = Nothing, Optional ByVal language As String = "0")
+    Public Sub New(Optional ByVal withTester As Boolean = True, Optional ByVal data As String = Nothing, Optional ByVal language As String = "0", Optional ByVal deviceReply As String = Nothing)
         Directory.CreateDirectory(PtyFolder)
         TempRecoder.SettingsFile.WriteSetting("PortName", PtyFolder & "/ttyS{0}")
         If language IsNot Nothing Then TempRecoder.SettingsFile.WriteSetting("LanguageFlag", language)
-        If withTester Then StartTester(data)
+        If deviceReply IsNot Nothing Then
+            StartDevice(TesterPort, deviceReply)
+        ElseIf withTester Then
+            StartTester(data)
+        End If
         watcher = New Timer With {.Interval = 50}
         watcher.Start()
         Form = New TempRecoder.frmMain()
@@ -59,6 +65,19 @@ Public Class Harness
         standIn.WaitForExit()
         standIn = Nothing
         WaitUntil(Function() Not File.Exists(PtyFolder & "/ttyS" & TesterPort), 5000)
+    End Sub
+
+    ''' <summary>
+    ''' A device on a pty at port n that answers every command line with reply, a reply that the
+    ''' stand-in never gives, or that never answers when reply is Nothing.
+    ''' </summary>
+    Public Sub StartDevice(ByVal port As Integer, ByVal reply As String)
+        Dim link As String = PtyFolder & "/ttyS" & port
+        Dim answer As String = If(reply Is Nothing, "cat > /dev/null", "while read -r line; do echo $DEVICE_REPLY; done")
+        Dim info As New ProcessStartInfo("socat", String.Format("pty,raw,echo=0,link={0} ""SYSTEM:{1}""", link, answer)) With {.UseShellExecute = False}
+        info.EnvironmentVariables("DEVICE_REPLY") = reply
+        devices(link) = Process.Start(info)
+        WaitUntil(Function() File.Exists(link), 5000)
     End Sub
 
     ''' <summary>The stand-in's state file as key=value pairs.</summary>
@@ -147,6 +166,11 @@ Public Class Harness
         Form.Dispose()
         watcher.Stop()
         StopTester()
+        For Each device As KeyValuePair(Of String, Process) In devices
+            device.Value.Kill()
+            device.Value.WaitForExit()
+            File.Delete(device.Key)
+        Next
         Pump(100)
     End Sub
 

@@ -8,7 +8,7 @@ Public Class StorageTests
     End Function
 
     ''' <summary>Reads a stored block with the toolbar's Read and waits until Read is enabled again.</summary>
-    Private Shared Sub ReadBlock(ByVal h As Harness, ByVal block As Integer)
+    Friend Shared Sub ReadBlock(ByVal h As Harness, ByVal block As Integer)
         h.Form.NumericUpDown1.Value = block
         h.ClickButton(h.Form.ToolBar3, h.Form.ToolBarButton3)
         Assert.False(h.Form.ToolBarButton3.Enabled)
@@ -75,6 +75,19 @@ Public Class StorageTests
             Assert.Equal({"No data in this block.", "This blok not exist."}, h.Messages)
             Assert.Empty(h.Form.ListView2.Items)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AMalformedPageReplyEndsTheReadWithOneFailure()
+        ' A block flag that is no digit, a reply cut off inside its head, a reading with no material digit.
+        For Each reply As String In {"Z:004001X001001", "Z:0040011001", "Z:0040011001001057400X0"}
+            Using h As New Harness(deviceReply:=reply)
+                ReadBlock(h, 1)
+                Harness.Pump(2500)
+                Assert.Equal({"Failed to read."}, h.Messages)
+                Assert.False(h.Form.Timer4.Enabled)
+            End Using
+        Next
     End Sub
 
     <Fact>

@@ -128,6 +128,13 @@ Public Class TestDataTests
         Dim table As Data.DataTable = TempRecoder.PrintDataSource.GetDataSource(2)
         Assert.Equal(6, table.Columns.Count)
         Assert.Equal({"2行1列", "2行2列", "2行3列", "6.2", "2", "12.4"}, table.Rows(1).ItemArray.Select(Function(v) v.ToString()).ToArray())
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Assert.Equal((12.4).ToString(), TempRecoder.PrintDataSource.GetDataSource(2).Rows(1)(5))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
         Dim empty As Data.DataTable = TempRecoder.PrintDataSource.GetDataSource(0)
         Assert.Equal(0, empty.Rows.Count)
         Assert.Equal(6, empty.Columns.Count)

@@ -23,6 +23,19 @@ Public Class TesterSettingsTests
     End Sub
 
     <Fact>
+    Public Sub CheckDevicePassesOverAPortThatOpensButDoesNotAnswerAlsoWhenCheckedAgain()
+        Using h As New Harness(withTester:=False)
+            h.StartDevice(2, Nothing)
+            h.StartTester()
+            h.Click(h.Form.ButtonPortCheck)
+            Assert.Equal("COM：" & Harness.TesterPort, h.Form.StatusBar1.Panels(0).Text)
+            h.Click(h.Form.ButtonPortCheck)
+            Assert.Equal("COM：" & Harness.TesterPort, h.Form.StatusBar1.Panels(0).Text)
+            Assert.Equal(Harness.TesterPort, h.Form.share)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReadShowsTheSettingsAndModifySendsNewOnes()
         Using h As New Harness()
             h.Click(h.Form.ButtonSetRead)
@@ -43,6 +56,33 @@ Public Class TesterSettingsTests
             Assert.Equal("S9207", h.State()("last"))
             h.Click(h.Form.ButtonSetRead)
             Assert.Equal({"M10 Forging Steel", "HB", "↓", "7 times"}, {h.Form.TextBox_OldStuff.Text, h.Form.TextBox_OldUnit.Text, h.Form.TextBox_OldDirection.Text, h.Form.TextBox_OldAve.Text})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReadOfAShortOrGarbledReplySaysSoAndTurnsTimer1BackOn()
+        For Each reply As String() In {({"DS:000,A", "Error of current interface for Leeb hardness tester"}), ({"DS:0X0,A:0P6", "Failed to read."})}
+            Using h As New Harness(deviceReply:=reply(0))
+                h.Click(h.Form.ButtonSetRead)
+                Assert.Equal({reply(1)}, h.Messages)
+                Assert.True(h.Form.Timer1.Enabled)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ChineseBrassAndBronzeHaveTheCodesOfTheEnglishOnes()
+        Using h As New Harness(language:="1")
+            h.Form.ComboBox_NewStuff.SelectedItem = h.Form.ComboBox_NewStuff.Items.Cast(Of String)().First(Function(item) item.EndsWith("黄铜"))
+            h.Form.ComboBox_NewUnit.SelectedItem = "HRB"
+            h.Form.ComboBox_NewDirection.SelectedItem = "↓"
+            h.Form.ComboBox_NewAve.SelectedItem = "不平均"
+            h.Click(h.Form.ButtonSetChange)
+            Assert.Equal("S6300", h.State()("last"))
+            h.Click(h.Form.ButtonSetRead)
+            Assert.Equal("M7 黄铜", h.Form.TextBox_OldStuff.Text)
+            StorageTests.ReadBlock(h, 4)
+            Assert.Equal("黄铜", h.Form.ListView2.Items(0).SubItems(3).Text)
         End Using
     End Sub
 
