@@ -358,6 +358,41 @@ Partial Public Class frmMain
                         ToolBarButton3.Enabled = True
                         Exit Sub
                     End If
+
+                    ' The requested block must not exceed the stored group count. With 12 groups
+                    ' stored, block 12 is read and block 13 is refused.
+                    If (CSng(ReadString.Substring(n + 2, 3))) < Convert.ToSingle(NumericUpDown1.Text) Then
+                        Timer4.Enabled = False
+                        Timer1.Enabled = True
+                        If LanguageFlag = "1" Then
+                            MsgBox("此组不存在", MsgBoxStyle.Exclamation, "存储")
+                        Else
+                            MsgBox("This blok not exist.", MsgBoxStyle.Exclamation, "Error")
+                        End If
+
+                        ToolBarButton3.Enabled = True
+                        Exit Sub
+                    Else
+                        TextBox_TotalNum.Text = CSng(ReadString.Substring(n + 9, 3))
+                        TextBox_TotalPage.Text = CSng(ReadString.Substring(n + 12, 3))
+                        If TextBox_TotalPage.Text <> "" Then
+                            TotalPage = CSng(ReadString.Substring(n + 12, 3))
+                        End If
+                        TotalNum = CSng(ReadString.Substring(n + 9, 3))
+                        ' A page holds nine readings, and the last page (NumericUpDown4 equal to the
+                        ' page count) holds the remainder. 23 readings on 3 pages give 9, 9 and 5
+                        ' rows, and 18 readings on 2 pages give 9 and 9. If NumericUpDown4 is above
+                        ' the page count, LineNumber stays 0 and nothing is listed.
+                        If (TotalNum Mod 9) > 0 And Convert.ToSingle(NumericUpDown4.Text) = CSng(ReadString.Substring(n + 12, 3)) Then
+                            LineNumber = (TotalNum Mod 9)
+                        ElseIf (TotalNum Mod 9) = 0 And Convert.ToSingle(NumericUpDown4.Text) = CSng(ReadString.Substring(n + 12, 3)) Then
+                            LineNumber = 9
+                        ElseIf Convert.ToSingle(NumericUpDown4.Text) < CSng(ReadString.Substring(n + 12, 3)) Then
+                            LineNumber = 9
+                        End If
+
+
+                    End If
                 Catch ex As Exception
                     Timer4.Enabled = False
                     Timer1.Enabled = True
@@ -369,41 +404,6 @@ Partial Public Class frmMain
                     ToolBarButton3.Enabled = True
                     Exit Sub
                 End Try
-
-                ' The requested block must not exceed the stored group count. With 12 groups
-                ' stored, block 12 is read and block 13 is refused.
-                If (CSng(ReadString.Substring(n + 2, 3))) < Convert.ToSingle(NumericUpDown1.Text) Then
-                    Timer4.Enabled = False
-                    Timer1.Enabled = True
-                    If LanguageFlag = "1" Then
-                        MsgBox("此组不存在", MsgBoxStyle.Exclamation, "存储")
-                    Else
-                        MsgBox("This blok not exist.", MsgBoxStyle.Exclamation, "Error")
-                    End If
-
-                    ToolBarButton3.Enabled = True
-                    Exit Sub
-                Else
-                    TextBox_TotalNum.Text = CSng(ReadString.Substring(n + 9, 3))
-                    TextBox_TotalPage.Text = CSng(ReadString.Substring(n + 12, 3))
-                    If TextBox_TotalPage.Text <> "" Then
-                        TotalPage = CSng(ReadString.Substring(n + 12, 3))
-                    End If
-                    TotalNum = CSng(ReadString.Substring(n + 9, 3))
-                    ' A page holds nine readings, and the last page (NumericUpDown4 equal to the
-                    ' page count) holds the remainder. 23 readings on 3 pages give 9, 9 and 5
-                    ' rows, and 18 readings on 2 pages give 9 and 9. If NumericUpDown4 is above
-                    ' the page count, LineNumber stays 0 and nothing is listed.
-                    If (TotalNum Mod 9) > 0 And Convert.ToSingle(NumericUpDown4.Text) = CSng(ReadString.Substring(n + 12, 3)) Then
-                        LineNumber = (TotalNum Mod 9)
-                    ElseIf (TotalNum Mod 9) = 0 And Convert.ToSingle(NumericUpDown4.Text) = CSng(ReadString.Substring(n + 12, 3)) Then
-                        LineNumber = 9
-                    ElseIf Convert.ToSingle(NumericUpDown4.Text) < CSng(ReadString.Substring(n + 12, 3)) Then
-                        LineNumber = 9
-                    End If
-
-
-                End If
                 For i As Integer = 0 To LineNumber - 1
                     ' Date_count runs across all pages. Once it reaches the reading count, the
                     ' transfer ends as a success before the rest of this page is parsed.

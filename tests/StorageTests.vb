@@ -79,8 +79,9 @@ Public Class StorageTests
 
     <Fact>
     Public Sub AMalformedPageReplyEndsTheReadWithOneFailure()
-        ' A block flag that is no digit, a reply cut off inside its head, a reading with no material digit.
-        For Each reply As String In {"Z:004001X001001", "Z:0040011001", "Z:0040011001001057400X0"}
+        ' A block flag or a reading count that is no digit, a reply cut off inside its head, a reading
+        ' with no material digit.
+        For Each reply As String In {"Z:004001X001001", "Z:0040011X01001", "Z:0040011001", "Z:0040011001001057400X0"}
             Using h As New Harness(deviceReply:=reply)
                 ReadBlock(h, 1)
                 Harness.Pump(2500)
