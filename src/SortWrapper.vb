@@ -1,5 +1,3 @@
-Imports System.Collections
-
 ''' <summary>
 ''' Pairs a list item with a column index so the comparer can sort by that column's text.
 ''' </summary>

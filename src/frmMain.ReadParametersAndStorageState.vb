@@ -1,8 +1,3 @@
-Imports System.IO.Ports
-Imports System.Threading
-
-Imports System.Windows.Forms
-
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 

@@ -1,6 +1,3 @@
-Imports Microsoft.Office.Interop.Excel
-Imports System.Media
-
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 

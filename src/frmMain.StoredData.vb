@@ -1,8 +1,3 @@
-Imports GoldPrinter
-Imports Excel = Microsoft.Office.Interop.Excel
-Imports System.Resources
-Imports Microsoft.Office.Core
-
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
