@@ -12,7 +12,7 @@ Partial Public Class frmMain
     Dim Value_no As Integer
     Public Event DataCome As DataComeEventHandler
     ''' <summary>
-    ''' Set True only by a successful handshake in Button10_Click; the port scan reads it to decide
+    ''' Set True only by a successful handshake in Handshake_Click; the port scan reads it to decide
     ''' whether the current port answered.
     ''' </summary>
     Public PotrFlagAgain As Boolean
@@ -73,7 +73,7 @@ Partial Public Class frmMain
                 cRS232.PortOpen = True
                 If cRS232.PortFlag Then
                     ' Runs the "G" handshake on this port; PotrFlagAgain tells the result.
-                    Button10_Click(Nothing, Nothing)
+                    Handshake_Click(Nothing, Nothing)
                     If PotrFlagAgain = True Then          '通过握手讯号判断
                         error_code = -1
 
@@ -333,14 +333,14 @@ Partial Public Class frmMain
     ''' The printer object is released when the form closes and set to Nothing so the disposed
     ''' object is not reached again.
     ''' </summary>
-    Private Sub frmEasyPrint_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+    Private Sub frmMain_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         misGoldPrinter.Dispose()
         misGoldPrinter = Nothing
     End Sub
     ''' <summary>
     ''' Handshake: sends "G" plus a line feed and treats a long enough reply as a connected tester.
     ''' </summary>
-    Private Sub Button10_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Handshake_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim sValue As String = ""
         Dim iLen As Integer
         Dim sData As String = ""
@@ -387,7 +387,7 @@ Partial Public Class frmMain
     ''' Joins the first column of every selected row with no separator; rows "3" and "12" show as
     ''' "312".
     ''' </summary>
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowSelectedNumbers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             Dim s As String = ""
             For Each livItem As ListViewItem In ListView1.SelectedItems
@@ -422,7 +422,7 @@ Partial Public Class frmMain
         rr = Nothing
     End Sub
 
-    Private Sub Button3_Click_2(sender As Object, e As EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Me.ListView1.GridLines = True '显示网格线
         Me.ListView1.View = View.Details '显示细节  
 
@@ -439,7 +439,7 @@ Partial Public Class frmMain
         AddHandler ListView1.ColumnClick, AddressOf listView1_ColumnClick
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked_1(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
 
         ' Opens str_url with whatever program the shell links to it.
         Process.Start(str_url)
@@ -452,7 +452,7 @@ Partial Public Class frmMain
     ''' operator fields. A line with too few fields throws, and the exception is swallowed, so that
     ''' line is skipped.
     ''' </summary>
-    Private Sub Button5_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click, ExportToolStripMenuItem.Click
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click, ExportToolStripMenuItem.Click
         Dim bValudate As Boolean = False
         Dim iReadcounter As Integer
         ' A local string that hides the form's TextBox1 control inside this method.

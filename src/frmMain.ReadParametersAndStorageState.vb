@@ -428,7 +428,7 @@ Partial Public Class frmMain
         Else
             ButtonPortCheck.Image = My.Resources.connect_green
             ' i and old are both fixed at 0, so the six digits are always "000000". The command
-            ' equals the one in Button_GroupRead_Click1.
+            ' equals the one in StorageStatSend_Click.
             If i \ 100 Mod 10 = 0 Then
                 m = "0"
             ElseIf i \ 100 Mod 10 = 1 Then
@@ -695,7 +695,7 @@ Partial Public Class frmMain
     ''' Sends the same "Z000000" query as StorageStatRead_Click but reads nothing. On success Timer1
     ''' is left off.
     ''' </summary>
-    Private Sub Button_GroupRead_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub StorageStatSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim strDateSend As String = ""
         If cRS232.PortOpen = False Then
             ButtonPortCheck.Image = My.Resources.connect_gray

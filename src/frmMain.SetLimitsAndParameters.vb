@@ -26,7 +26,7 @@ Partial Public Class frmMain
     ''' of the lower limit, then a line feed. For example, scale index 1 with 650 and 300 gives
     ''' "M106500300". It needs an open port and a selected scale.
     ''' </summary>
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_LimitSet.Click
+    Private Sub Button_LimitSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_LimitSet.Click
 
         Dim Hardness_SetMode As String
         Hardness_SetMode = 0
@@ -337,7 +337,7 @@ Partial Public Class frmMain
     ''' Sends the measurement settings as "S", material, unit, direction and averaging digits, then
     ''' a line feed. For example, M3, HRC, ↑ and 5 averages give "S2445".
     ''' </summary>
-    Private Sub ButtonSetOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSetChange.Click
+    Private Sub ButtonSetChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSetChange.Click
         Dim newHD As String
         newHD = 0
         Dim NewMa As String
@@ -408,7 +408,7 @@ Partial Public Class frmMain
 
             '硬度单位
             If ComboBox_NewUnit.SelectedItem = "HLD" Then
-                ' The first unit item comes from ComboBox1_SelectedIndexChanged and may be a
+                ' The first unit item comes from ComboBox_NewStuff_SelectedIndexChanged and may be a
                 ' sensor label such as "LDL" or "HLG". That label matches no branch here and is
                 ' sent as "0", the same as HLD.
                 newHunit = "0"
@@ -526,7 +526,7 @@ Partial Public Class frmMain
 #Region "ComboBox"
 
     '根据不同材料，调整不同单位
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_NewStuff.SelectedIndexChanged
+    Private Sub ComboBox_NewStuff_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_NewStuff.SelectedIndexChanged
         ' Rebuilds the unit list for the chosen material. The first entry is the label for the
         ' current DisplaySensor, and it defaults to "HLD" when the sensor value matches none of
         ' these cases.
@@ -549,7 +549,7 @@ Partial Public Class frmMain
         End If
 
         ' Items.Clear also clears the unit selection, so after a material change the unit must be
-        ' picked again before ButtonSetOK_Click will send.
+        ' picked again before ButtonSetChange_Click will send.
         Select Case ComboBox_NewStuff.SelectedIndex
 
             ' Case values are material indexes in M1–M10 order, the same order used for the

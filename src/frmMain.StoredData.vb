@@ -24,7 +24,7 @@ Partial Public Class frmMain
     ' 存储——组读--------------------------------------------------------------
     '*********************************************************************************
 
-    Private Sub Button_GroupRead_Click2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub StorageStatShow_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Dim ReadString As String = ""
         Dim inum As Integer, cx As String = "", n As Integer
@@ -104,7 +104,7 @@ Partial Public Class frmMain
         Timer1.Enabled = False
         ' Convert.ToInt16 throws for text that is not a whole number or is above 32767.
         Dim Block As Integer = Convert.ToInt16(NumericUpDown1.Text)
-        ' Button5_Click_1 sets Page_count to 1 when a transfer starts, so the first request asks
+        ' BlockRead_Click sets Page_count to 1 when a transfer starts, so the first request asks
         ' for page 0.
         Dim PageNum As Integer = Page_count - 1
         If Me.cRS232.PortOpen = False Then
@@ -596,7 +596,7 @@ Partial Public Class frmMain
     ' 存储——组页显示--------------------------------------------------------------
     '*********************************************************************************
 
-    Private Sub Button5_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BlockRead_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         If Me.cRS232.PortOpen = True Then
             ' These are reset before Timer4 starts, so row numbering restarts at 1 and the first
             ' page requested is 0.

@@ -50,7 +50,7 @@ Partial Public Class frmMain
         If e.Button Is LV1_New Then
             ButtonClear_Click(Nothing, Nothing)
         ElseIf e.Button Is LV1_Delete Then
-            Button8_Click(Nothing, Nothing)
+            LV1_Delete_Click(Nothing, Nothing)
         ElseIf e.Button Is LV1_Export Then
             导出ToolStripMenuItem_Click(Nothing, Nothing)
         ElseIf e.Button Is LV1_Print Then
@@ -68,7 +68,7 @@ Partial Public Class frmMain
         ElseIf e.Button Is ToolBarButton3 Then
             ' The page reader enables it again when the read ends.
             ToolBarButton3.Enabled = False
-            Button5_Click_1(Nothing, Nothing)
+            BlockRead_Click(Nothing, Nothing)
         ElseIf e.Button Is ToolBarButton4 Then
             Timer4.Enabled = False
             Timer1.Enabled = True
@@ -128,7 +128,7 @@ Partial Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' Save Value: writes infm.csv beside the program in the layout Button5_Click_2 reads: the
+    ''' Save Value: writes infm.csv beside the program in the layout Button5_Click reads: the
     ''' save date and the operation info. as title lines, so that the ref no., part and operator
     ''' stand at fields 7, 9 and 11 of the joined title lines, then the column titles and one line of
     ''' seven fields a row.

@@ -9,7 +9,7 @@ Partial Public Class frmMain
     ''' INI reads, language texts, list columns, then the port scan. The serial settings are fixed
     ''' before the scan so every port tried uses 9600 baud, no parity, 8 data bits and 1 stop bit.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim lngResult As Integer, intPort As Integer
         cRS232 = New cRS232()
         misGoldPrinter = New GoldPrinter.MisGoldPrinter()
@@ -436,7 +436,7 @@ Partial Public Class frmMain
 
     '删除行
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LV1_Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim i As Integer
         ' SelectedItems(0) throws when no row is selected; the Catch then skips the decrements, so
         ' the counters stay unchanged.

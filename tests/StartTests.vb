@@ -1,4 +1,4 @@
-''' <summary>The start: Form1_Load's scan, the status bar and the clock.</summary>
+''' <summary>The start: frmMain_Load's scan, the status bar and the clock.</summary>
 Public Class StartTests
 
     <Fact>
