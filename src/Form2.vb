@@ -54,7 +54,7 @@ Public Class Form2
             main.cRS232.PortOpen = False
             main.cRS232.CommPort = port
             main.cRS232.PortOpen = True
-            main.share = port
+            main.ConnectedPort = port
             main.ButtonPortCheck.Image = My.Resources.connect_green
             If main.LanguageFlag = "1" Then
                 main.StatusBar1.Panels.Item(0).Text = "端口是：" & port

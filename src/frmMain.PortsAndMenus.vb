@@ -7,7 +7,7 @@ Partial Public Class frmMain
     ''' Port number where the scan last got a handshake reply; the scan switches back to it once it
     ''' finishes.
     ''' </summary>
-    Public share As Integer
+    Public ConnectedPort As Integer
     Dim Value_num As Integer
     Dim Value_no As Integer
     Public Event DataCome As DataComeEventHandler
@@ -15,7 +15,7 @@ Partial Public Class frmMain
     ''' Set True only by a successful handshake in Handshake_Click; the port scan reads it to decide
     ''' whether the current port answered.
     ''' </summary>
-    Public PotrFlagAgain As Boolean
+    Public PortFlagAgain As Boolean
     Dim str_url As String
     ''' <summary>
     ''' When set, a successful port scan starts Timer1 again at a 500 ms interval.
@@ -62,7 +62,7 @@ Partial Public Class frmMain
         ' Kept off during the scan; the handshake turns it back on when it succeeds.
         Timer1.Enabled = False
         ' Cleared so that a handshake from an earlier scan does not count for a port of this one.
-        PotrFlagAgain = False
+        PortFlagAgain = False
         Dim error_code As Integer
         For portcontact As Integer = 1 To 50
             Try
@@ -72,13 +72,13 @@ Partial Public Class frmMain
                 cRS232.PortOpen = False  '关闭端口，不提示是否指定端口被占用
                 cRS232.PortOpen = True
                 If cRS232.PortFlag Then
-                    ' Runs the "G" handshake on this port; PotrFlagAgain tells the result.
+                    ' Runs the "G" handshake on this port; PortFlagAgain tells the result.
                     Handshake_Click(Nothing, Nothing)
-                    If PotrFlagAgain = True Then          '通过握手讯号判断
+                    If PortFlagAgain = True Then          '通过握手讯号判断
                         error_code = -1
 
 
-                        share = portcontact
+                        ConnectedPort = portcontact
                         Exit For
                     Else
                         error_code = 0
@@ -90,7 +90,7 @@ Partial Public Class frmMain
         Next
         ' error_code starts at 0, so if no port answers, the failure branch runs.
         If error_code = -1 Then
-            cRS232.CommPort = share
+            cRS232.CommPort = ConnectedPort
             ButtonPortCheck.Image = My.Resources.connect_green
             If LanguageFlag = "1" Then
                 StatusBar1.Panels.Item(0).Text = "端口是：" & cRS232.CommPort
@@ -109,7 +109,7 @@ Partial Public Class frmMain
             Timer2.Interval = 500
             Timer3.Interval = 500
         Else
-            PotrFlagAgain = False
+            PortFlagAgain = False
             ButtonPortCheck.Image = My.Resources.connect_gray
             If LanguageFlag = "1" Then
                 StatusBar1.Panels.Item(0).Text = "连接失败，请检查端口配置"
@@ -160,7 +160,7 @@ Partial Public Class frmMain
                                 MsgBox("Please open the communication port.", MsgBoxStyle.Exclamation, "Port Error")
                             End If
 
-                            PotrFlagAgain = False
+                            PortFlagAgain = False
                         End If
                         ' The fields are locked whether or not the port was open; Edit is the only
                         ' way to unlock them.
@@ -204,7 +204,7 @@ Partial Public Class frmMain
                                 MsgBox("Please open the communication port.", MsgBoxStyle.Exclamation, "Port Error")
                             End If
 
-                            PotrFlagAgain = False
+                            PortFlagAgain = False
                         End If
                         TextBox_bianhao.Enabled = False
                         TextBox_bujian.Enabled = False
@@ -366,7 +366,7 @@ Partial Public Class frmMain
                     Else
                         MsgBox("Test Equipment Connection successfully.", MsgBoxStyle.Information, "Port")
                     End If
-                    PotrFlagAgain = True                             '设置端口可以，是否要再检查的标记
+                    PortFlagAgain = True                             '设置端口可以，是否要再检查的标记
                     Timer1.Enabled = True      '打开定时器
                     Exit Sub
                 End If
@@ -379,7 +379,7 @@ Partial Public Class frmMain
                 MsgBox("Please open the communication port.", MsgBoxStyle.Exclamation, "Port Error")
             End If
 
-            PotrFlagAgain = False
+            PortFlagAgain = False
         End If
     End Sub
 
@@ -453,10 +453,9 @@ Partial Public Class frmMain
     ''' line is skipped.
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click, ExportToolStripMenuItem.Click
-        Dim bValudate As Boolean = False
+        Dim bValidated As Boolean = False
         Dim iReadcounter As Integer
-        ' A local string that hides the form's TextBox1 control inside this method.
-        Dim TextBox1 As String = ""
+        Dim titleText As String = ""
         Dim textnewLine As String = ""
         Dim strs() As String
         Dim str2() As String
@@ -478,12 +477,12 @@ Partial Public Class frmMain
                     End If
                 Else
                     If strs(0) = "序号" Or strs(0) = "No." Or strs(0) = "操作信息" Or strs(0) = "Operation Info." Or strs(0) = "保存日期" Or strs(0) = "Save Date" Then
-                        bValudate = True
+                        bValidated = True
                         ' Title lines are appended with no separator, so indices 7, 9 and 11 count
                         ' across the joined text. The last field of one line merges with the first
                         ' field of the next.
-                        TextBox1 &= textnewLine
-                        str2 = TextBox1.Split(New Char() {","c})
+                        titleText &= textnewLine
+                        str2 = titleText.Split(New Char() {","c})
                         TextBox_bianhao.Text = str2(7)
                         TextBox_bujian.Text = str2(9)
                         TextBox_caozuoyuan.Text = str2(11)
@@ -499,7 +498,7 @@ Partial Public Class frmMain
         Loop
         ' The file is judged foreign only when no title line was seen, even if data rows were
         ' loaded.
-        If bValudate = False Then
+        If bValidated = False Then
             If LanguageFlag = "1" Then
                 MsgBox("打开失败，所选文件不是Leeb hardness tester保存的文件", MsgBoxStyle.Exclamation, Me.Text)
             Else
@@ -508,6 +507,6 @@ Partial Public Class frmMain
         End If
         sr.Close()
         textnewLine = Nothing
-        TextBox1 = Nothing
+        titleText = Nothing
     End Sub
 End Class

@@ -21,12 +21,11 @@ Partial Public Class frmMain
         Dim strDataRX As String = ""
         Dim strRX As String = ""
         Dim strRXLength As Integer
-        Dim position As Integer
-        Dim position4 As Single
-        Dim position5 As Single
-        Dim position6 As Single
-        Dim position7 As Single
-        Dim position9 As Single
+        Dim averagingCode As Single
+        Dim materialCode As Single
+        Dim unitCode As Single
+        Dim directionCode As Single
+        Dim probeCode As Single
 
         If cRS232.PortOpen = True Then
             ButtonPortCheck.Image = My.Resources.connect_green
@@ -73,16 +72,16 @@ Partial Public Class frmMain
                 End If
 
                 Try
-                    ' position stays 0. Material is at index 5, unit at 6, direction at 7, averaging
+                    ' Material is at index 5, unit at 6, direction at 7, averaging
                     ' at 11 (&HB) and probe at 13 (&HD). With the two command characters in front,
                     ' index 5 is the fourth character of the reply. Each field is one character passed
                     ' to CSng, so a non-digit there raises InvalidCastException, which is reported as
                     ' a failed read.
-                    position5 = CSng(strDataRX.Substring(position + &H5, 1))
+                    materialCode = CSng(strDataRX.Substring(&H5, 1))
                     If LanguageFlag = "1" Then
                         ' A code outside 0 to 9 leaves the text from the previous read in place. The
                         ' same holds for the unit, direction and averaging lists below.
-                        Select Case position5
+                        Select Case materialCode
                             Case 0
                                 TextBox_OldStuff.Text = "M1 碳钢和铸钢"
                             Case 1
@@ -105,7 +104,7 @@ Partial Public Class frmMain
                                 TextBox_OldStuff.Text = "M10 锻钢"
                         End Select
                     Else
-                        Select Case position5
+                        Select Case materialCode
                             Case 0
                                 TextBox_OldStuff.Text = "M1 Steel/Cast Steel"
                             Case 1
@@ -130,10 +129,10 @@ Partial Public Class frmMain
                     End If
 
 
-                    position9 = CSng(strDataRX.Substring(position + &HD, 1))
+                    probeCode = CSng(strDataRX.Substring(&HD, 1))
                     ' Codes 1 to 5 are named probes and 0 is E. Any other digit shows D, so this box
                     ' is never left stale.
-                    Select Case position9
+                    Select Case probeCode
                         Case 1
                             TextBoxForProbe.Text = "DC"
                         Case 2
@@ -150,8 +149,8 @@ Partial Public Class frmMain
                             TextBoxForProbe.Text = "D"
                     End Select
 
-                    position6 = CSng(strDataRX.Substring(position + &H6, 1))
-                    Select Case position6
+                    unitCode = CSng(strDataRX.Substring(&H6, 1))
+                    Select Case unitCode
                         ' The Leeb scale for code 0 follows DisplaySensor. Any value other than the
                         ' six listed shows HLD.
                         Case 0
@@ -188,8 +187,8 @@ Partial Public Class frmMain
                             TextBox_OldUnit.Text = "σb"
                     End Select
 
-                    position7 = CSng(strDataRX.Substring(position + &H7, 1))
-                    Select Case position7
+                    directionCode = CSng(strDataRX.Substring(&H7, 1))
+                    Select Case directionCode
                         Case 0
                             TextBox_OldDirection.Text = "↓"
                         Case 1
@@ -204,10 +203,10 @@ Partial Public Class frmMain
                             TextBox_OldDirection.Text = "Auto"
                     End Select
 
-                    position4 = CSng(strDataRX.Substring(position + &HB, 1))
+                    averagingCode = CSng(strDataRX.Substring(&HB, 1))
                     If LanguageFlag = "1" Then
                         ' Codes 1 and 2 show "--" rather than an averaging count.
-                        Select Case position4
+                        Select Case averagingCode
                             Case 0
                                 TextBox_OldAve.Text = "不平均"
                             Case 1
@@ -226,7 +225,7 @@ Partial Public Class frmMain
                                 TextBox_OldAve.Text = "7次平均"
                         End Select
                     Else
-                        Select Case position4
+                        Select Case averagingCode
                             Case 0
                                 TextBox_OldAve.Text = "0 time"
                             Case 1
@@ -281,7 +280,7 @@ Partial Public Class frmMain
         If cRS232.PortOpen = True Then
             Timer1.Enabled = False
             ButtonPortCheck.Image = My.Resources.connect_green
-            Dim strDateSend As String
+            Dim strDataSend As String
             Dim m, n, s As String
             ' Convert.ToInt16 throws on text that is not a whole number or that lies outside
             ' -32768 to 32767.
@@ -360,7 +359,7 @@ Partial Public Class frmMain
             End If
             ' Example: block 42 sends "A042" and a line feed. The number is always zero-padded to
             ' three characters.
-            strDateSend = "A" & m & n & s & Chr(10)
+            strDataSend = "A" & m & n & s & Chr(10)
             Dim responds As Microsoft.VisualBasic.MsgBoxResult
             Dim iStyle As Microsoft.VisualBasic.MsgBoxStyle
             Dim subTitle As String
@@ -383,7 +382,7 @@ Partial Public Class frmMain
             responds = Microsoft.VisualBasic.MsgBox(strnotsure, iStyle, subTitle)
             If responds = MsgBoxResult.Ok Then '判断是否点击"确定"
                 ' The block is deleted only once the question is answered with OK.
-                cRS232.WriteData(strDateSend)
+                cRS232.WriteData(strDataSend)
                 cRS232.TimeDelay(300)
                 ' Implicit conversion of the control text. It throws if the text is not numeric.
                 ID = NumericUpDown3.Text
@@ -587,7 +586,6 @@ Partial Public Class frmMain
         Dim strRXLength As Integer
         Dim strData As String = ""
         Dim i As Integer = 0
-        Dim position1 As Integer
         Dim max As Integer = 0
         Dim min As Integer = 0
         Dim ttimes As Object = ""
@@ -638,13 +636,13 @@ Partial Public Class frmMain
                     Exit Sub
                 End If
                 Try
-                    ' position1 stays 0, so the stored-block count is the three characters at
+                    ' The stored-block count is the three characters at
                     ' indices 2 to 4. Example "120": count 120, remaining 999 − 120 = 879, memory
                     ' 100 − 120/400 = 99.7. The "/" is floating-point division, so the percentage
                     ' keeps its fraction.
-                    TextBox_GroupCoun.Text = CStr(CStr(CInt(strData.Substring(position1 + &H2, &H3))))
-                    TextBox_ResidualGroup.Text = 999 - CInt(strData.Substring(position1 + &H2, &H3))
-                    TextBoxMemoryPer.Text = 100 - (CInt(strData.Substring(position1 + &H2, &H3)) / 400)
+                    TextBox_GroupCoun.Text = CStr(CInt(strData.Substring(&H2, &H3)))
+                    TextBox_ResidualGroup.Text = 999 - CInt(strData.Substring(&H2, &H3))
+                    TextBoxMemoryPer.Text = 100 - (CInt(strData.Substring(&H2, &H3)) / 400)
 
                 Catch ex As Exception
                     Timer1.Enabled = True
@@ -696,7 +694,7 @@ Partial Public Class frmMain
     ''' is left off.
     ''' </summary>
     Private Sub StorageStatSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim strDateSend As String = ""
+        Dim strDataSend As String = ""
         If cRS232.PortOpen = False Then
             ButtonPortCheck.Image = My.Resources.connect_gray
             If LanguageFlag = "1" Then
@@ -709,8 +707,8 @@ Partial Public Class frmMain
         End If
         ButtonPortCheck.Image = My.Resources.connect_green
         Timer1.Enabled = False
-        strDateSend = "Z" & "000" & "000" & Chr(10)
-        cRS232.WriteData(strDateSend)
+        strDataSend = "Z" & "000" & "000" & Chr(10)
+        cRS232.WriteData(strDataSend)
         cRS232.TimeDelay(300)
     End Sub
 End Class

@@ -30,7 +30,7 @@ Partial Public Class frmMain
 
         Dim Hardness_SetMode As String
         Hardness_SetMode = 0
-        Dim NewMax_H, NewMax_nH, NewMax_Ten, NewMax_One, NewMin_H, NewMin_nH, NewMin_Ten, NewMin_One, NewMax As String
+        Dim NewMax_H, NewMax_nH, NewMax_Ten, NewMax_One, NewMin_H, NewMin_nH, NewMin_Ten, NewMin_One, NewLimits As String
 
         ' The port is checked first, and the connect icon is updated to match before any message
         ' is shown.
@@ -317,8 +317,8 @@ Partial Public Class frmMain
                 ' Timer1 stays off while the command is written and during the 300 ms wait. It
                 ' restarts only after the message box is closed.
                 Timer1.Enabled = False
-                NewMax = "M" + Hardness_SetMode + NewMax_H + NewMax_nH + NewMax_Ten + NewMax_One + NewMin_H + NewMin_nH + NewMin_Ten + NewMin_One + Chr(10)
-                Me.cRS232.WriteData(NewMax)
+                NewLimits = "M" + Hardness_SetMode + NewMax_H + NewMax_nH + NewMax_Ten + NewMax_One + NewMin_H + NewMin_nH + NewMin_Ten + NewMin_One + Chr(10)
+                Me.cRS232.WriteData(NewLimits)
                 ' No reply is read, so the success message only means the frame was handed to
                 ' WriteData.
                 Me.cRS232.TimeDelay(300)

@@ -27,7 +27,7 @@ Partial Public Class frmMain
     Private Sub StorageStatShow_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Dim ReadString As String = ""
-        Dim inum As Integer, cx As String = "", n As Integer
+        Dim inum As Integer, cx As String = ""
 
         If Me.cRS232.PortOpen = False Then
             ButtonPortCheck.Image = My.Resources.connect_gray
@@ -68,11 +68,11 @@ Partial Public Class frmMain
                 ' The group count is the three characters from index 2. A reply under 5 characters
                 ' or with non-digits there is a failed read.
                 Try
-                    TextBox_GroupCoun.Text = CInt(ReadString.Substring(n + 2, 3))
+                    TextBox_GroupCoun.Text = CInt(ReadString.Substring(2, 3))
                     ' 999 minus the stored count. With 120 groups stored this shows 879.
-                    TextBox_ResidualGroup.Text = 999 - (CInt(ReadString.Substring(n + 2, 3)))
+                    TextBox_ResidualGroup.Text = 999 - (CInt(ReadString.Substring(2, 3)))
                     ' The division runs before the subtraction, so 200 stored groups show 99.5.
-                    TextBoxMemoryPer.Text = 100 - (CInt(ReadString.Substring(n + 2, 3))) / 400
+                    TextBoxMemoryPer.Text = 100 - (CInt(ReadString.Substring(2, 3))) / 400
                 Catch ex As Exception
                     If LanguageFlag = "1" Then
                         MsgBox("读取失败", MsgBoxStyle.Exclamation, "错误")
@@ -286,9 +286,8 @@ Partial Public Class frmMain
     Private Sub ButtonPageView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Dim ReadString As String = ""
-        ' n is never assigned and stays 0, so every offset below counts from the first character
-        ' of the reply.
-        Dim inum As Integer, cx As String = "", n As Integer
+        ' Every offset below counts from the first character of the reply.
+        Dim inum As Integer, cx As String = ""
         Dim m, e1, TF, D, CD As Single
         Dim MaterialString, CFString, TFString, CDString As Object
 
@@ -339,7 +338,7 @@ Partial Public Class frmMain
                 ' the reading count and 12-14 the page count. From 15 on there is one 8-character
                 ' record per reading.
                 Try
-                    CD = CSng(ReadString.Substring(n + 8, 1))
+                    CD = CSng(ReadString.Substring(8, 1))
                     ' A flag of 0 means the requested block holds no readings.
                     If CD = 0 Then
                         Timer4.Enabled = False
@@ -356,7 +355,7 @@ Partial Public Class frmMain
 
                     ' The requested block must not exceed the stored group count. With 12 groups
                     ' stored, block 12 is read and block 13 is refused.
-                    If (CSng(ReadString.Substring(n + 2, 3))) < Convert.ToSingle(NumericUpDown1.Text) Then
+                    If (CSng(ReadString.Substring(2, 3))) < Convert.ToSingle(NumericUpDown1.Text) Then
                         Timer4.Enabled = False
                         Timer1.Enabled = True
                         If LanguageFlag = "1" Then
@@ -368,21 +367,21 @@ Partial Public Class frmMain
                         ToolBarButton3.Enabled = True
                         Exit Sub
                     Else
-                        TextBox_TotalNum.Text = CSng(ReadString.Substring(n + 9, 3))
-                        TextBox_TotalPage.Text = CSng(ReadString.Substring(n + 12, 3))
+                        TextBox_TotalNum.Text = CSng(ReadString.Substring(9, 3))
+                        TextBox_TotalPage.Text = CSng(ReadString.Substring(12, 3))
                         If TextBox_TotalPage.Text <> "" Then
-                            TotalPage = CSng(ReadString.Substring(n + 12, 3))
+                            TotalPage = CSng(ReadString.Substring(12, 3))
                         End If
-                        TotalNum = CSng(ReadString.Substring(n + 9, 3))
+                        TotalNum = CSng(ReadString.Substring(9, 3))
                         ' A page holds nine readings, and the last page (NumericUpDown4 equal to the
                         ' page count) holds the remainder. 23 readings on 3 pages give 9, 9 and 5
                         ' rows, and 18 readings on 2 pages give 9 and 9. If NumericUpDown4 is above
                         ' the page count, LineNumber stays 0 and nothing is listed.
-                        If (TotalNum Mod 9) > 0 And Convert.ToSingle(NumericUpDown4.Text) = CSng(ReadString.Substring(n + 12, 3)) Then
+                        If (TotalNum Mod 9) > 0 And Convert.ToSingle(NumericUpDown4.Text) = CSng(ReadString.Substring(12, 3)) Then
                             LineNumber = (TotalNum Mod 9)
-                        ElseIf (TotalNum Mod 9) = 0 And Convert.ToSingle(NumericUpDown4.Text) = CSng(ReadString.Substring(n + 12, 3)) Then
+                        ElseIf (TotalNum Mod 9) = 0 And Convert.ToSingle(NumericUpDown4.Text) = CSng(ReadString.Substring(12, 3)) Then
                             LineNumber = 9
-                        ElseIf Convert.ToSingle(NumericUpDown4.Text) < CSng(ReadString.Substring(n + 12, 3)) Then
+                        ElseIf Convert.ToSingle(NumericUpDown4.Text) < CSng(ReadString.Substring(12, 3)) Then
                             LineNumber = 9
                         End If
 
@@ -416,7 +415,7 @@ Partial Public Class frmMain
                     End If
                     Try
                         '材质
-                        m = CSng(ReadString.Substring(n + 21 + i * 8, 1))
+                        m = CSng(ReadString.Substring(21 + i * 8, 1))
                         If LanguageFlag = "1" Then
                             ' There is no Case Else, so a code outside 0-9 keeps the text of the
                             ' previous reading, or "" for the first reading.
@@ -467,7 +466,7 @@ Partial Public Class frmMain
                             End Select
                         End If
                         '冲击方向
-                        e1 = CSng(ReadString.Substring(n + 22 + i * 8, 1))
+                        e1 = CSng(ReadString.Substring(22 + i * 8, 1))
                         ' Direction codes above 5 and unknown scale codes below likewise keep the
                         ' previous reading's text.
                         Select Case e1
@@ -485,7 +484,7 @@ Partial Public Class frmMain
                                 CFString = "Auto"
                         End Select
                         '硬度类型
-                        TF = CSng(ReadString.Substring(n + 20 + i * 8, 1))
+                        TF = CSng(ReadString.Substring(20 + i * 8, 1))
                         Select Case TF
                             Case 0
                                 TFString = "HLD"
@@ -514,18 +513,18 @@ Partial Public Class frmMain
                         ' 45.2. HRB takes four digits from +1 in tenths. All other scales take
                         ' three digits from +1.
                         If TF = 8 Then
-                            D = CSng(ReadString.Substring(n + 15 + i * 8, 4))
+                            D = CSng(ReadString.Substring(15 + i * 8, 4))
                             CDString = D
                         ElseIf TF = 4 Or TF = 5 Then
-                            D = CSng(ReadString.Substring(n + 17 + i * 8, 3))
+                            D = CSng(ReadString.Substring(17 + i * 8, 3))
                             D = D / 10
                             CDString = D
                         ElseIf TF = 3 Then
-                            D = CSng(ReadString.Substring(n + 16 + i * 8, 4))
+                            D = CSng(ReadString.Substring(16 + i * 8, 4))
                             D = D / 10
                             CDString = D
                         Else
-                            D = CSng(ReadString.Substring(n + 16 + i * 8, 3))
+                            D = CSng(ReadString.Substring(16 + i * 8, 3))
                             CDString = D
                         End If
                         ' A value of 0 is taken as the end of the stored data and reported as a

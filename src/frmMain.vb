@@ -10,7 +10,7 @@ Partial Public Class frmMain
     ''' before the scan so every port tried uses 9600 baud, no parity, 8 data bits and 1 stop bit.
     ''' </summary>
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim lngResult As Integer, intPort As Integer
+        Dim scanResult As Integer, intPort As Integer
         cRS232 = New cRS232()
         misGoldPrinter = New GoldPrinter.MisGoldPrinter()
         ' The logo is optional; with no logo.jpg beside the program the picture box keeps whatever
@@ -360,9 +360,9 @@ Partial Public Class frmMain
                 ' when this line runs.
                 cRS232.PortOpen = Not cRS232.PortOpen
                 If cRS232.PortFlag = True Then
-                    lngResult = -1
+                    scanResult = -1
 
-                    share = intPort
+                    ConnectedPort = intPort
                     Exit For
 
                 End If
@@ -371,21 +371,21 @@ Partial Public Class frmMain
 
             End Try
         Next intPort
-        ' lngResult starts at 0 and becomes -1 only on a hit, so 0 here means no port in 1 to 40
+        ' scanResult starts at 0 and becomes -1 only on a hit, so 0 here means no port in 1 to 40
         ' answered.
-        If lngResult = -1 Then
+        If scanResult = -1 Then
 
 
             ButtonPortCheck.Image = My.Resources.connect_green
 
-            ' share keeps the found port number; CommPort is set back to it before the final open.
-            cRS232.CommPort = share
+            ' ConnectedPort keeps the found port number; CommPort is set back to it before the final open.
+            cRS232.CommPort = ConnectedPort
 
 
             If LanguageFlag = "1" Then
-                StatusBar1.Panels(0).Text = "端口是：" & share
+                StatusBar1.Panels(0).Text = "端口是：" & ConnectedPort
             Else
-                StatusBar1.Panels(0).Text = "COM：" & share
+                StatusBar1.Panels(0).Text = "COM：" & ConnectedPort
 
             End If
             ' The port is opened again explicitly after the scan, and only then is Timer1 started.

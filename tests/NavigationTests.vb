@@ -64,7 +64,7 @@ Public Class NavigationTests
             h.Click(h.Form.端口选择SToolStripMenuItem)
             Assert.Equal({"COM"}, h.Dialogs)
             Assert.True(h.Form.cRS232.PortOpen)
-            Assert.Equal(Harness.TesterPort, h.Form.share)
+            Assert.Equal(Harness.TesterPort, h.Form.ConnectedPort)
             Assert.Equal("COM：" & Harness.TesterPort, h.Form.StatusBar1.Panels(0).Text)
         End Using
     End Sub

@@ -5,7 +5,7 @@ Public Class StartTests
     Public Sub LoadFindsTheTesterPort()
         Using h As New Harness()
             Assert.True(h.Form.cRS232.PortOpen)
-            Assert.Equal(Harness.TesterPort, h.Form.share)
+            Assert.Equal(Harness.TesterPort, h.Form.ConnectedPort)
             Assert.Equal("COM：" & Harness.TesterPort, h.Form.StatusBar1.Panels(0).Text)
             Assert.Empty(h.Messages)
             Assert.Equal(8, h.Form.ListView1.Columns.Count)

@@ -31,7 +31,7 @@ Public Class TesterSettingsTests
             Assert.Equal("COM：" & Harness.TesterPort, h.Form.StatusBar1.Panels(0).Text)
             h.Click(h.Form.ButtonPortCheck)
             Assert.Equal("COM：" & Harness.TesterPort, h.Form.StatusBar1.Panels(0).Text)
-            Assert.Equal(Harness.TesterPort, h.Form.share)
+            Assert.Equal(Harness.TesterPort, h.Form.ConnectedPort)
         End Using
     End Sub
 
