@@ -9,7 +9,6 @@ Partial Public Class frmMain
     ''' </summary>
     Public ConnectedPort As Integer
     Dim Value_num As Integer
-    Dim Value_no As Integer
     Public Event DataCome As DataComeEventHandler
     ''' <summary>
     ''' Set True only by a successful handshake in Handshake_Click; the port scan reads it to decide
@@ -125,9 +124,6 @@ Partial Public Class frmMain
     ''' feed, with a 300 ms pause after each command.
     ''' </summary>
     Private Sub Button_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Save.Click
-        Dim msg As String = ""
-        Dim mstr As String = ""
-
         If LanguageFlag = "1" Then
             If TextBox_bianhao.Text = "" Then
                 MsgBox("请填写编号信息", MsgBoxStyle.Exclamation, "保存")
@@ -139,18 +135,12 @@ Partial Public Class frmMain
                         MsgBox("请填写操作员信息", MsgBoxStyle.Exclamation, "保存")
                     Else
                         If cRS232.PortOpen Then
-                            mstr = TextBox_bianhao.Text
                             ButtonPortCheck.Image = My.Resources.connect_green
-                            msg = "U" & mstr & vbLf
-                            cRS232.WriteData(msg)
+                            cRS232.WriteData("U" & TextBox_bianhao.Text & vbLf)
                             cRS232.TimeDelay(300)
-                            mstr = TextBox_bujian.Text
-                            msg = "F" & mstr & vbLf
-                            cRS232.WriteData(msg)
+                            cRS232.WriteData("F" & TextBox_bujian.Text & vbLf)
                             cRS232.TimeDelay(300)
-                            mstr = TextBox_caozuoyuan.Text
-                            msg = "Q" & mstr & vbLf
-                            cRS232.WriteData(msg)
+                            cRS232.WriteData("Q" & TextBox_caozuoyuan.Text & vbLf)
                             cRS232.TimeDelay(300)
                         Else
                             ButtonPortCheck.Image = My.Resources.connect_gray
@@ -183,18 +173,12 @@ Partial Public Class frmMain
                         MsgBox("Please fill out the Operator information.", MsgBoxStyle.Exclamation, "Tips")
                     Else
                         If cRS232.PortOpen Then
-                            mstr = TextBox_bianhao.Text
                             ButtonPortCheck.Image = My.Resources.connect_green
-                            msg = "U" & mstr & vbLf
-                            cRS232.WriteData(msg)
+                            cRS232.WriteData("U" & TextBox_bianhao.Text & vbLf)
                             cRS232.TimeDelay(300)
-                            mstr = TextBox_bujian.Text
-                            msg = "F" & mstr & vbLf
-                            cRS232.WriteData(msg)
+                            cRS232.WriteData("F" & TextBox_bujian.Text & vbLf)
                             cRS232.TimeDelay(300)
-                            mstr = TextBox_caozuoyuan.Text
-                            msg = "Q" & mstr & vbLf
-                            cRS232.WriteData(msg)
+                            cRS232.WriteData("Q" & TextBox_caozuoyuan.Text & vbLf)
                             cRS232.TimeDelay(300)
                         Else
                             ButtonPortCheck.Image = My.Resources.connect_gray
@@ -402,7 +386,6 @@ Partial Public Class frmMain
         ' The dialog is modal, so this method waits until Form2 is closed.
         Dim m_sub_frm As New Form2    '声明次窗口名称
         m_sub_frm.ShowDialog(Me)          '调用子窗口 
-        m_sub_frm = Nothing
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -419,7 +402,6 @@ Partial Public Class frmMain
         rr.WriteLine(TextBox1.Text)
         rr.Flush()
         rr.Close()
-        rr = Nothing
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
@@ -454,12 +436,10 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click, ExportToolStripMenuItem.Click
         Dim bValidated As Boolean = False
-        Dim iReadcounter As Integer
         Dim titleText As String = ""
         Dim textnewLine As String = ""
         Dim strs() As String
         Dim str2() As String
-        iReadcounter = 0
         Dim openFileName As String = Application.StartupPath & "\infm.csv"
 
         Dim sr As New StreamReader(openFileName, System.Text.Encoding.Default)
@@ -472,7 +452,6 @@ Partial Public Class frmMain
                     ' Field 4 may be empty; fields 0 to 3, 5 and 6 may not.
                     If Not strs(0) = "" And Not strs(1) = "" And Not strs(2) = "" And Not strs(3) = "" And Not strs(5) = "" And Not strs(6) = "" Then
                         ListView1.Items.Add(New ListViewItem(New String() {strs(0), strs(1), strs(2), strs(3), strs(4), strs(5), strs(6)}))
-                        iReadcounter += 1
                         Value_num += 1
                     End If
                 Else
@@ -506,7 +485,5 @@ Partial Public Class frmMain
             End If
         End If
         sr.Close()
-        textnewLine = Nothing
-        titleText = Nothing
     End Sub
 End Class

@@ -32,7 +32,7 @@ Partial Public Class frmMain
             Timer1.Enabled = False
             ' The command is kept at the front of the receive buffer, so every offset below counts
             ' from this "D", not from the first reply character.
-            strDataRX = "D" & Chr(10)
+            strDataRX = "D" & vbLf
 
             cRS232.WriteData(strDataRX)
             cRS232.TimeDelay(300)
@@ -359,7 +359,7 @@ Partial Public Class frmMain
             End If
             ' Example: block 42 sends "A042" and a line feed. The number is always zero-padded to
             ' three characters.
-            strDataSend = "A" & m & n & s & Chr(10)
+            strDataSend = "A" & m & n & s & vbLf
             Dim responds As Microsoft.VisualBasic.MsgBoxResult
             Dim iStyle As Microsoft.VisualBasic.MsgBoxStyle
             Dim subTitle As String
@@ -569,7 +569,7 @@ Partial Public Class frmMain
             End If
             ' Result: "Z000000" and a line feed. The first three digits come from i and the last
             ' three from old.
-            strDataRX = "Z" & m & n & s & m0 & n0 & s0 & Chr(10)
+            strDataRX = "Z" & m & n & s & m0 & n0 & s0 & vbLf
             cRS232.WriteData(strDataRX)
             cRS232.TimeDelay(300)
         End If
@@ -585,15 +585,6 @@ Partial Public Class frmMain
         Dim strRX As String = ""
         Dim strRXLength As Integer
         Dim strData As String = ""
-        Dim i As Integer = 0
-        Dim max As Integer = 0
-        Dim min As Integer = 0
-        Dim ttimes As Object = ""
-        Dim tmax As Object = ""
-        Dim tmin As Object = ""
-        Dim maxnumber As Object = ""
-        Dim minnumber As Object = ""
-        Dim tnumber As Object = ""
         If cRS232.PortOpen = True Then
             ButtonPortCheck.Image = My.Resources.connect_green
             ' Unlike the settings read, the buffer starts empty, so offsets count from the first
@@ -707,7 +698,7 @@ Partial Public Class frmMain
         End If
         ButtonPortCheck.Image = My.Resources.connect_green
         Timer1.Enabled = False
-        strDataSend = "Z" & "000" & "000" & Chr(10)
+        strDataSend = "Z" & "000" & "000" & vbLf
         cRS232.WriteData(strDataSend)
         cRS232.TimeDelay(300)
     End Sub

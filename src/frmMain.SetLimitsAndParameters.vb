@@ -29,7 +29,6 @@ Partial Public Class frmMain
     Private Sub Button_LimitSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_LimitSet.Click
 
         Dim Hardness_SetMode As String
-        Hardness_SetMode = 0
         Dim NewMax_H, NewMax_nH, NewMax_Ten, NewMax_One, NewMin_H, NewMin_nH, NewMin_Ten, NewMin_One, NewLimits As String
 
         ' The port is checked first, and the connect icon is updated to match before any message
@@ -317,7 +316,7 @@ Partial Public Class frmMain
                 ' Timer1 stays off while the command is written and during the 300 ms wait. It
                 ' restarts only after the message box is closed.
                 Timer1.Enabled = False
-                NewLimits = "M" + Hardness_SetMode + NewMax_H + NewMax_nH + NewMax_Ten + NewMax_One + NewMin_H + NewMin_nH + NewMin_Ten + NewMin_One + Chr(10)
+                NewLimits = "M" + Hardness_SetMode + NewMax_H + NewMax_nH + NewMax_Ten + NewMax_One + NewMin_H + NewMin_nH + NewMin_Ten + NewMin_One + vbLf
                 Me.cRS232.WriteData(NewLimits)
                 ' No reply is read, so the success message only means the frame was handed to
                 ' WriteData.
@@ -339,7 +338,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub ButtonSetChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSetChange.Click
         Dim newHD As String
-        newHD = 0
         Dim NewMa As String
         Dim newHave As String
         Dim newHunit As String
@@ -500,7 +498,7 @@ Partial Public Class frmMain
 
             ' The frame is exactly five characters plus the line feed, and each field is a single
             ' digit.
-            newHD = "S" + NewMa + newHunit + newHdirect + newHave + Chr(10)
+            newHD = "S" + NewMa + newHunit + newHdirect + newHave + vbLf
             Me.cRS232.WriteData(newHD)
             Me.cRS232.TimeDelay(300)
 

@@ -272,7 +272,7 @@ Partial Public Class frmMain
         ' Sends "Z", three block digits, three page digits and a line feed. Block 7 and page 12
         ' give "Z007012". Only the last three digits of each number are sent, so block 1234 goes
         ' out as "234".
-        SendString = "Z" + HundredNumbers + TenNumbers + SingleNumber + HundredPage + TenPage + SinglePage + Chr(10)
+        SendString = "Z" + HundredNumbers + TenNumbers + SingleNumber + HundredPage + TenPage + SinglePage + vbLf
 
         Me.cRS232.WriteData(SendString)
 

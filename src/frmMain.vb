@@ -21,7 +21,6 @@ Partial Public Class frmMain
         End If
         info_path = Application.StartupPath & "\infm.csv"
         If File.Exists(info_path) = True Then  '打开文件
-            Dim row1 As String = ""
             Dim info As String = ""
             Dim strValue() As String
             ' Encoding.Default is the system ANSI code page, so infm.csv is expected in that
@@ -43,8 +42,6 @@ Partial Public Class frmMain
                 End Try
             End While
             fsR.Close()
-            info = Nothing
-            row1 = Nothing
 
         End If
         cRS232.BaudRate = cRS232.eBaudRates.BR_9600
@@ -292,10 +289,8 @@ Partial Public Class frmMain
             LabelForProbe.Text = "Probe"
         End If
 
-        ' Enabled is Boolean, so 1 becomes True and 0 becomes False: Save starts enabled and Edit
-        ' disabled.
-        Button_Save.Enabled = 1
-        Button_Edit.Enabled = 0
+        Button_Save.Enabled = True
+        Button_Edit.Enabled = False
         ' fTimer is set here, so the check before starting Timer1 passes unless something changes
         ' it in between.
         fTimer = True
@@ -438,15 +433,13 @@ Partial Public Class frmMain
 
     Private Sub LV1_Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim i As Integer
-        ' SelectedItems(0) throws when no row is selected; the Catch then skips the decrements, so
-        ' the counters stay unchanged.
+        ' SelectedItems(0) throws when no row is selected; the Catch then skips the decrement, so
+        ' the counter stays unchanged.
         Try
-            ' Value_num is the row count of ListView1; Value_no is reduced with it.
+            ' Value_num is the row count of ListView1.
             If Value_num > 0 Then
                 ListView1.Items.Remove(ListView1.SelectedItems(0))
                 Value_num = Value_num - 1
-
-                Value_no = Value_no - 1
                 ' Rows are renumbered from 1 in column 0 after a removal. For example, deleting
                 ' row 2 of 4 leaves rows numbered 1, 2, 3. This needs Value_num to equal the
                 ' number of items, or Item(i - 1) goes past the end.
@@ -483,14 +476,13 @@ Partial Public Class frmMain
             End If
 
             result = MsgBox(value, button, sign)
-            ' Only OK clears; Cancel or closing the box keeps the rows and counters.
+            ' Only OK clears; Cancel or closing the box keeps the rows and the row count.
             If result = MsgBoxResult.Ok Then
-                ' Timer1 is stopped while the list and both counters are reset and then restarted,
+                ' Timer1 is stopped while the list and the row count are reset and then restarted,
                 ' so after a confirmed clear Timer1 is enabled even if it was off before.
                 Timer1.Enabled = False
                 ListView1.Items.Clear()
                 Value_num = 0
-                Value_no = 0
                 Timer1.Enabled = True
             End If
         End If
