@@ -5,7 +5,7 @@ Partial Public Class frmMain
 
     Private Page_count As Integer
     Private TotalPage As Integer
-    Private Date_count As Integer
+    Private Data_count As Integer
     Friend WithEvents NumericUpDown1 As System.Windows.Forms.NumericUpDown
     Friend WithEvents TextBox_TotalPage As System.Windows.Forms.TextBox
     Friend WithEvents TextBox_TotalNum As System.Windows.Forms.TextBox
@@ -399,9 +399,9 @@ Partial Public Class frmMain
                     Exit Sub
                 End Try
                 For i As Integer = 0 To LineNumber - 1
-                    ' Date_count runs across all pages. Once it reaches the reading count, the
+                    ' Data_count runs across all pages. Once it reaches the reading count, the
                     ' transfer ends as a success before the rest of this page is parsed.
-                    If Date_count = TotalNum Then
+                    If Data_count = TotalNum Then
                         Timer4.Enabled = False
                         Timer1.Enabled = True
                         If LanguageFlag = "1" Then
@@ -544,13 +544,13 @@ Partial Public Class frmMain
                             Exit Sub
                         End If
                         ' GG and GGG readings, and readings with the Auto direction, are parsed
-                        ' but neither listed nor counted in Date_count.
+                        ' but neither listed nor counted in Data_count.
                         If TF <> 6 And TF <> 7 And e1 <> 5 Then
-                            Date_count = Date_count + 1
+                            Data_count = Data_count + 1
                             ' The columns are block, page, running reading number, material,
                             ' direction, scale and value.
                             ListView2.Items.Add(New System.Windows.Forms.ListViewItem(New String() _
-                            {Convert.ToInt16(NumericUpDown1.Text), Page_count, Date_count, MaterialString, CFString, TFString, CDString}))
+                            {Convert.ToInt16(NumericUpDown1.Text), Page_count, Data_count, MaterialString, CFString, TFString, CDString}))
 
                         End If
 
@@ -600,7 +600,7 @@ Partial Public Class frmMain
             ' These are reset before Timer4 starts, so row numbering restarts at 1 and the first
             ' page requested is 0.
             Page_count = 1
-            Date_count = 0
+            Data_count = 0
             Timer1.Enabled = False
             Timer4.Enabled = True
         Else
