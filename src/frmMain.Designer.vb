@@ -13,9 +13,9 @@ Partial Class frmMain
         Me.Label_curr = New System.Windows.Forms.Label()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.退出ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.退出ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ExportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.文件ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.新建ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OpenOToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.导出ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
         Me.PrintPToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -25,8 +25,8 @@ Partial Class frmMain
         Me.退出ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.端口PToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.端口选择SToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.端口ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.选择端口ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.存储ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.存储状态ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.删除ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.读页数据ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
@@ -156,14 +156,14 @@ Partial Class frmMain
         Me.Label_Down90 = New System.Windows.Forms.Label()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
         Me.TBarMain = New System.Windows.Forms.ToolBar()
-        Me.tbtnNew = New System.Windows.Forms.ToolBarButton()
-        Me.tbtnExport = New System.Windows.Forms.ToolBarButton()
-        Me.tbtnPrint = New System.Windows.Forms.ToolBarButton()
+        Me.tbtnTestData = New System.Windows.Forms.ToolBarButton()
+        Me.tbtnSetUp = New System.Windows.Forms.ToolBarButton()
+        Me.tbtnStorage = New System.Windows.Forms.ToolBarButton()
         Me.tbtnL = New System.Windows.Forms.ToolBarButton()
-        Me.tbtnHRC = New System.Windows.Forms.ToolBarButton()
-        Me.tbtnHRB = New System.Windows.Forms.ToolBarButton()
-        Me.tbtnHB = New System.Windows.Forms.ToolBarButton()
-        Me.tbtnHV = New System.Windows.Forms.ToolBarButton()
+        Me.tbtnCalibration = New System.Windows.Forms.ToolBarButton()
+        Me.tbtnContactUs = New System.Windows.Forms.ToolBarButton()
+        Me.tbtnGuide = New System.Windows.Forms.ToolBarButton()
+        Me.tbtnAbout = New System.Windows.Forms.ToolBarButton()
         Me.Label_bianhao = New System.Windows.Forms.Label()
         Me.Label_bujian = New System.Windows.Forms.Label()
         Me.Label_caozuoyuan = New System.Windows.Forms.Label()
@@ -230,32 +230,32 @@ Partial Class frmMain
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.退出ToolStripMenuItem, Me.端口PToolStripMenuItem, Me.端口ToolStripMenuItem, Me.选项ToolStripMenuItem, Me.LanguageToolStripMenuItem, Me.帮助ToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.文件ToolStripMenuItem, Me.端口PToolStripMenuItem, Me.存储ToolStripMenuItem, Me.选项ToolStripMenuItem, Me.LanguageToolStripMenuItem, Me.帮助ToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(728, 24)
         Me.MenuStrip1.TabIndex = 102
         Me.MenuStrip1.Text = "MenuStrip1"
         '
-        '退出ToolStripMenuItem
+        '文件ToolStripMenuItem
         '
-        Me.退出ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.退出ToolStripMenuItem1, Me.ExportToolStripMenuItem, Me.导出ToolStripMenuItem, Me.ToolStripSeparator4, Me.PrintPToolStripMenuItem, Me.PageSetUpUToolStripMenuItem, Me.PrintPreviewRToolStripMenuItem, Me.ToolStripSeparator1, Me.退出ToolStripMenuItem2})
-        Me.退出ToolStripMenuItem.Name = "退出ToolStripMenuItem"
-        Me.退出ToolStripMenuItem.Size = New System.Drawing.Size(57, 20)
-        Me.退出ToolStripMenuItem.Text = "File(&F)"
+        Me.文件ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.新建ToolStripMenuItem, Me.OpenOToolStripMenuItem, Me.导出ToolStripMenuItem, Me.ToolStripSeparator4, Me.PrintPToolStripMenuItem, Me.PageSetUpUToolStripMenuItem, Me.PrintPreviewRToolStripMenuItem, Me.ToolStripSeparator1, Me.退出ToolStripMenuItem2})
+        Me.文件ToolStripMenuItem.Name = "文件ToolStripMenuItem"
+        Me.文件ToolStripMenuItem.Size = New System.Drawing.Size(57, 20)
+        Me.文件ToolStripMenuItem.Text = "File(&F)"
         '
-        '退出ToolStripMenuItem1
+        '新建ToolStripMenuItem
         '
-        Me.退出ToolStripMenuItem1.Name = "退出ToolStripMenuItem1"
-        Me.退出ToolStripMenuItem1.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.退出ToolStripMenuItem1.Size = New System.Drawing.Size(169, 22)
-        Me.退出ToolStripMenuItem1.Text = "New(&N)"
+        Me.新建ToolStripMenuItem.Name = "新建ToolStripMenuItem"
+        Me.新建ToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.新建ToolStripMenuItem.Size = New System.Drawing.Size(169, 22)
+        Me.新建ToolStripMenuItem.Text = "New(&N)"
         '
-        'ExportToolStripMenuItem
+        'OpenOToolStripMenuItem
         '
-        Me.ExportToolStripMenuItem.Name = "ExportToolStripMenuItem"
-        Me.ExportToolStripMenuItem.Size = New System.Drawing.Size(169, 22)
-        Me.ExportToolStripMenuItem.Text = "Open(&O)"
+        Me.OpenOToolStripMenuItem.Name = "OpenOToolStripMenuItem"
+        Me.OpenOToolStripMenuItem.Size = New System.Drawing.Size(169, 22)
+        Me.OpenOToolStripMenuItem.Text = "Open(&O)"
         '
         '导出ToolStripMenuItem
         '
@@ -311,18 +311,18 @@ Partial Class frmMain
         Me.端口选择SToolStripMenuItem.Size = New System.Drawing.Size(154, 22)
         Me.端口选择SToolStripMenuItem.Text = "端口选择(&S)"
         '
-        '端口ToolStripMenuItem
+        '存储ToolStripMenuItem
         '
-        Me.端口ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.选择端口ToolStripMenuItem, Me.删除ToolStripMenuItem, Me.读页数据ToolStripMenuItem, Me.ToolStripSeparator2, Me.ImportBlockIToolStripMenuItem, Me.SaveStorageSToolStripMenuItem, Me.ToolStripSeparator3, Me.PrintPToolStripMenuItem1, Me.PageSetupUToolStripMenuItem1, Me.PrintPreviewRToolStripMenuItem1})
-        Me.端口ToolStripMenuItem.Name = "端口ToolStripMenuItem"
-        Me.端口ToolStripMenuItem.Size = New System.Drawing.Size(85, 20)
-        Me.端口ToolStripMenuItem.Text = "Storage(&M)"
+        Me.存储ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.存储状态ToolStripMenuItem, Me.删除ToolStripMenuItem, Me.读页数据ToolStripMenuItem, Me.ToolStripSeparator2, Me.ImportBlockIToolStripMenuItem, Me.SaveStorageSToolStripMenuItem, Me.ToolStripSeparator3, Me.PrintPToolStripMenuItem1, Me.PageSetupUToolStripMenuItem1, Me.PrintPreviewRToolStripMenuItem1})
+        Me.存储ToolStripMenuItem.Name = "存储ToolStripMenuItem"
+        Me.存储ToolStripMenuItem.Size = New System.Drawing.Size(85, 20)
+        Me.存储ToolStripMenuItem.Text = "Storage(&M)"
         '
-        '选择端口ToolStripMenuItem
+        '存储状态ToolStripMenuItem
         '
-        Me.选择端口ToolStripMenuItem.Name = "选择端口ToolStripMenuItem"
-        Me.选择端口ToolStripMenuItem.Size = New System.Drawing.Size(193, 22)
-        Me.选择端口ToolStripMenuItem.Text = "Storage State(&O)"
+        Me.存储状态ToolStripMenuItem.Name = "存储状态ToolStripMenuItem"
+        Me.存储状态ToolStripMenuItem.Size = New System.Drawing.Size(193, 22)
+        Me.存储状态ToolStripMenuItem.Text = "Storage State(&O)"
         '
         '删除ToolStripMenuItem
         '
@@ -1546,7 +1546,7 @@ Partial Class frmMain
         'TBarMain
         '
         Me.TBarMain.Appearance = System.Windows.Forms.ToolBarAppearance.Flat
-        Me.TBarMain.Buttons.AddRange(New System.Windows.Forms.ToolBarButton() {Me.tbtnNew, Me.tbtnExport, Me.tbtnPrint, Me.tbtnL, Me.tbtnHRC, Me.tbtnHRB, Me.tbtnHB, Me.tbtnHV})
+        Me.TBarMain.Buttons.AddRange(New System.Windows.Forms.ToolBarButton() {Me.tbtnTestData, Me.tbtnSetUp, Me.tbtnStorage, Me.tbtnL, Me.tbtnCalibration, Me.tbtnContactUs, Me.tbtnGuide, Me.tbtnAbout})
         Me.TBarMain.ButtonSize = New System.Drawing.Size(60, 22)
         Me.TBarMain.DropDownArrows = True
         Me.TBarMain.ImageList = Me.ImageList1
@@ -1558,23 +1558,23 @@ Partial Class frmMain
         Me.TBarMain.TabIndex = 149
         Me.TBarMain.Wrappable = False
         '
-        'tbtnNew
+        'tbtnTestData
         '
-        Me.tbtnNew.ImageIndex = 5
-        Me.tbtnNew.Name = "tbtnNew"
-        Me.tbtnNew.ToolTipText = "Test Value"
+        Me.tbtnTestData.ImageIndex = 5
+        Me.tbtnTestData.Name = "tbtnTestData"
+        Me.tbtnTestData.ToolTipText = "Test Value"
         '
-        'tbtnExport
+        'tbtnSetUp
         '
-        Me.tbtnExport.ImageIndex = 6
-        Me.tbtnExport.Name = "tbtnExport"
-        Me.tbtnExport.ToolTipText = "Set Up"
+        Me.tbtnSetUp.ImageIndex = 6
+        Me.tbtnSetUp.Name = "tbtnSetUp"
+        Me.tbtnSetUp.ToolTipText = "Set Up"
         '
-        'tbtnPrint
+        'tbtnStorage
         '
-        Me.tbtnPrint.ImageIndex = 8
-        Me.tbtnPrint.Name = "tbtnPrint"
-        Me.tbtnPrint.ToolTipText = "Storage"
+        Me.tbtnStorage.ImageIndex = 8
+        Me.tbtnStorage.Name = "tbtnStorage"
+        Me.tbtnStorage.ToolTipText = "Storage"
         '
         'tbtnL
         '
@@ -1582,32 +1582,32 @@ Partial Class frmMain
         Me.tbtnL.Name = "tbtnL"
         Me.tbtnL.ToolTipText = "Limits"
         '
-        'tbtnHRC
+        'tbtnCalibration
         '
-        Me.tbtnHRC.ImageIndex = 11
-        Me.tbtnHRC.Name = "tbtnHRC"
-        Me.tbtnHRC.ToolTipText = "User Calibration"
+        Me.tbtnCalibration.ImageIndex = 11
+        Me.tbtnCalibration.Name = "tbtnCalibration"
+        Me.tbtnCalibration.ToolTipText = "User Calibration"
         '
-        'tbtnHRB
+        'tbtnContactUs
         '
-        Me.tbtnHRB.ImageIndex = 10
-        Me.tbtnHRB.Name = "tbtnHRB"
-        Me.tbtnHRB.ToolTipText = "Mail to us"
-        Me.tbtnHRB.Visible = False
+        Me.tbtnContactUs.ImageIndex = 10
+        Me.tbtnContactUs.Name = "tbtnContactUs"
+        Me.tbtnContactUs.ToolTipText = "Mail to us"
+        Me.tbtnContactUs.Visible = False
         '
-        'tbtnHB
+        'tbtnGuide
         '
-        Me.tbtnHB.ImageIndex = 7
-        Me.tbtnHB.Name = "tbtnHB"
-        Me.tbtnHB.ToolTipText = "User's Guide "
-        Me.tbtnHB.Visible = False
+        Me.tbtnGuide.ImageIndex = 7
+        Me.tbtnGuide.Name = "tbtnGuide"
+        Me.tbtnGuide.ToolTipText = "User's Guide "
+        Me.tbtnGuide.Visible = False
         '
-        'tbtnHV
+        'tbtnAbout
         '
-        Me.tbtnHV.ImageIndex = 9
-        Me.tbtnHV.Name = "tbtnHV"
-        Me.tbtnHV.ToolTipText = "About"
-        Me.tbtnHV.Visible = False
+        Me.tbtnAbout.ImageIndex = 9
+        Me.tbtnAbout.Name = "tbtnAbout"
+        Me.tbtnAbout.ToolTipText = "About"
+        Me.tbtnAbout.Visible = False
         '
         'Label_bianhao
         '
@@ -1861,14 +1861,14 @@ Partial Class frmMain
 
     Private components As System.ComponentModel.IContainer
     Friend WithEvents Label_curr As System.Windows.Forms.Label
-    Friend WithEvents 退出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents 退出ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 文件ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 新建ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 导出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 退出ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 端口PToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 端口选择SToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents 端口ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents 选择端口ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 存储ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 存储状态ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 删除ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 读页数据ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 选项ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -1880,7 +1880,7 @@ Partial Class frmMain
     Friend WithEvents 联系我们ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 关于ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents ExportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenOToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents PrintPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PageSetUpUToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -1972,14 +1972,14 @@ Partial Class frmMain
     Friend WithEvents Label_Down90 As System.Windows.Forms.Label
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents TBarMain As System.Windows.Forms.ToolBar
-    Friend WithEvents tbtnNew As System.Windows.Forms.ToolBarButton
-    Friend WithEvents tbtnExport As System.Windows.Forms.ToolBarButton
-    Friend WithEvents tbtnPrint As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbtnTestData As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbtnSetUp As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbtnStorage As System.Windows.Forms.ToolBarButton
     Friend WithEvents tbtnL As System.Windows.Forms.ToolBarButton
-    Friend WithEvents tbtnHRC As System.Windows.Forms.ToolBarButton
-    Friend WithEvents tbtnHRB As System.Windows.Forms.ToolBarButton
-    Friend WithEvents tbtnHB As System.Windows.Forms.ToolBarButton
-    Friend WithEvents tbtnHV As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbtnCalibration As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbtnContactUs As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbtnGuide As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbtnAbout As System.Windows.Forms.ToolBarButton
     Friend WithEvents Label_bianhao As System.Windows.Forms.Label
     Friend WithEvents Label_bujian As System.Windows.Forms.Label
     Friend WithEvents Label_caozuoyuan As System.Windows.Forms.Label

@@ -212,7 +212,7 @@ Partial Public Class frmMain
         Button_Save.Enabled = True
     End Sub
 
-    Private Sub 选择端口ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 选择端口ToolStripMenuItem.Click
+    Private Sub 存储状态ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 存储状态ToolStripMenuItem.Click
         TabControl2.SelectedTab = TabPage5
         TabControl3.SelectedTab = TabPage8
     End Sub
@@ -434,7 +434,7 @@ Partial Public Class frmMain
     ''' operator fields. A line with too few fields throws, and the exception is swallowed, so that
     ''' line is skipped.
     ''' </summary>
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click, ExportToolStripMenuItem.Click
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click, OpenOToolStripMenuItem.Click
         Dim bValidated As Boolean = False
         Dim titleText As String = ""
         Dim textnewLine As String = ""

@@ -33,15 +33,15 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub TBarMain_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles TBarMain.ButtonClick
-        If e.Button Is tbtnNew Then
+        If e.Button Is tbtnTestData Then
             TabControl2.SelectedTab = TabPage3
-        ElseIf e.Button Is tbtnExport Then
+        ElseIf e.Button Is tbtnSetUp Then
             硬度计设置ToolStripMenuItem_Click(Nothing, Nothing)
-        ElseIf e.Button Is tbtnPrint Then
+        ElseIf e.Button Is tbtnStorage Then
             TabControl2.SelectedTab = TabPage5
         ElseIf e.Button Is tbtnL Then
             上下限设置ToolStripMenuItem_Click(Nothing, Nothing)
-        ElseIf e.Button Is tbtnHRC Then
+        ElseIf e.Button Is tbtnCalibration Then
             用户校准ToolStripMenuItem_Click(Nothing, Nothing)
         End If
     End Sub

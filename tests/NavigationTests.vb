@@ -9,14 +9,14 @@ Public Class NavigationTests
             Dim f As TempRecoder.frmMain = h.Form
             Dim shown = Function() f.TabControl2.SelectedTab.Name & If(f.TabControl2.SelectedTab Is f.TabPage5, "/" & f.TabControl3.SelectedTab.Name, "")
             Dim seen As New List(Of String)
-            For Each button As ToolBarButton In {f.tbtnExport, f.tbtnL, f.tbtnHRC, f.tbtnNew}
+            For Each button As ToolBarButton In {f.tbtnSetUp, f.tbtnL, f.tbtnCalibration, f.tbtnTestData}
                 h.ClickButton(f.TBarMain, button)
                 seen.Add(shown())
             Next
             f.TabControl3.SelectedTab = f.TabPage10
-            h.ClickButton(f.TBarMain, f.tbtnPrint)
+            h.ClickButton(f.TBarMain, f.tbtnStorage)
             seen.Add(shown())
-            For Each item As ToolStripMenuItem In {f.上下限设置ToolStripMenuItem, f.用户校准ToolStripMenuItem, f.硬度计设置ToolStripMenuItem, f.选择端口ToolStripMenuItem, f.删除ToolStripMenuItem, f.读页数据ToolStripMenuItem}
+            For Each item As ToolStripMenuItem In {f.上下限设置ToolStripMenuItem, f.用户校准ToolStripMenuItem, f.硬度计设置ToolStripMenuItem, f.存储状态ToolStripMenuItem, f.删除ToolStripMenuItem, f.读页数据ToolStripMenuItem}
                 h.Click(item)
                 seen.Add(shown())
             Next

@@ -12,7 +12,7 @@ Public Class TestDataTests
         Using h As New Harness(withTester:=False)
             h.Click(h.Form.Button3)
             h.Answer = "Cancel"
-            h.Click(h.Form.退出ToolStripMenuItem1)
+            h.Click(h.Form.新建ToolStripMenuItem)
             Assert.Equal(7, h.Form.ListView1.Items.Count)
             Assert.Contains("Sure to create a new test form?", h.Messages)
             h.Answer = "OK"
@@ -45,12 +45,12 @@ Public Class TestDataTests
             h.Form.TextBox_caozuoyuan.Text = "Li"
             Dim saved As String() = Column(h.Form.ListView1, 5)
             h.Click(h.Form.导出ToolStripMenuItem)
-            h.Click(h.Form.退出ToolStripMenuItem1)
+            h.Click(h.Form.新建ToolStripMenuItem)
             h.Form.TextBox_bianhao.Text = ""
             h.Form.TextBox_bujian.Text = ""
             h.Form.TextBox_caozuoyuan.Text = ""
             h.Messages.Clear()
-            h.Click(h.Form.ExportToolStripMenuItem)
+            h.Click(h.Form.OpenOToolStripMenuItem)
             Assert.Empty(h.Messages)
             Assert.Equal(saved, Column(h.Form.ListView1, 5))
             Assert.Equal({"1", "2", "3", "4", "5", "6", "7"}, Column(h.Form.ListView1, 0))
